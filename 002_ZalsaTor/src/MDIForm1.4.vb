@@ -132,7 +132,7 @@ Partial Public Class MDIForm1
         Next
 
         If DownSampleLas3frm Is Nothing OrElse DownSampleLas3frm.IsDisposed Then
-            DownSampleLas3frm = New frmDownSampleLas3
+            DownSampleLas3frm = New frmMiberixFilters
             DownSampleLas3frm.MdiParent = Me
         End If
         DownSampleLas3frm.Show()
@@ -481,7 +481,7 @@ Partial Public Class MDIForm1
             ChildForm.Close()
         Next
         If Ascii2Lasfrm Is Nothing OrElse Ascii2Lasfrm.IsDisposed Then
-            Ascii2Lasfrm = New FrmToolsASCII2LAS_1
+            Ascii2Lasfrm = New frmToolsASCII2LAS
             Ascii2Lasfrm.MdiParent = Me
         End If
         Ascii2Lasfrm.Show()

@@ -64,7 +64,7 @@ Partial Public Class MDIForm1
     Private Bin2Textfrm As frmChangeExtension
     Private CollectCrvMnmfrm As frmCollectCrvMnm
     Private CollectHeaderDatafrm As frmCollectHeaderData
-    Private Ascii2Lasfrm As FrmToolsASCII2LAS_1
+    Private Ascii2Lasfrm As frmToolsASCII2LAS
     Private MsExcel2Lasfrm As FrmToolsMsExcel2LAS
     Private Csv2Spacefrm As frmChangeExtension
     Private CsvTime2LASfrm As frmToolsCsvTime2LAS
@@ -77,7 +77,7 @@ Partial Public Class MDIForm1
     Private ExtractQueryfrm As frmHelp
     Private ModifyLasHeaderfrm As frmModifyLasHeader
     Private CoreXlsToLasfrm As frmCoreXlsToLas
-    Private DownSampleLas3frm As frmDownSampleLas3
+    Private DownSampleLas3frm As frmMiberixFilters
     Private Helpfrm As frmHelp
     Private ViewFaultyFileListfrm As frmHelp
     ' Variables==============================================

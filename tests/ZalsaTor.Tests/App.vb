@@ -1,0 +1,104 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program as ZalsaTor.exe does (My.MyApplication.Main) on its own thread, in a working
+''' folder prepared as the README's start command prepares run/, and runs test code on that thread.
+''' Message boxes are answered from a timer and their texts kept in Messages.
+''' </summary>
+Public Module App
+
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ZalsaTorTests")
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
+    Public Main As ZalsaTor.MDIForm1
+    Private uiThread As Thread
+
+    Public ReadOnly Property RepoRoot As String
+        Get
+            Dim d As String = AppDomain.CurrentDomain.BaseDirectory
+            Do Until Directory.Exists(Path.Combine(d, "002_ZalsaTor"))
+                d = Path.GetDirectoryName(d)
+            Loop
+            Return d
+        End Get
+    End Property
+
+    ''' <summary>The name under which the program finds C:\BradeRo\... in the working folder.</summary>
+    Public Function P(ByVal windowsPath As String) As String
+        Return Path.Combine(Folder, windowsPath)
+    End Function
+
+    Private Sub Prepare()
+        If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+        Directory.CreateDirectory(Folder)
+        Dim help As String = Path.Combine(RepoRoot, "002_ZalsaTor", "Help")
+        For Each f As String In Directory.GetFiles(help, "*", SearchOption.AllDirectories)
+            Dim rel As String = f.Substring(help.Length + 1).Replace("/", "\")
+            File.Copy(f, P("C:\BradeRo\Help\" & rel))
+        Next
+        Directory.CreateDirectory(P("C:\BradeRo\Temp\"))
+        Directory.CreateDirectory(P("C:\BradeRo\FaultyFiles\"))
+        Directory.SetCurrentDirectory(Folder)
+    End Sub
+
+    Public Sub Start()
+        If uiThread IsNot Nothing AndAlso uiThread.IsAlive Then Exit Sub
+        If uiThread Is Nothing Then Prepare()
+        Main = Nothing
+        uiThread = New Thread(Sub() ZalsaTor.My.MyApplication.Main(New String() {}))
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.Start()
+        Dim until As Date = Now.AddSeconds(60)
+        Do While Main Is Nothing AndAlso Now < until
+            Thread.Sleep(100)
+            Main = Application.OpenForms.OfType(Of ZalsaTor.MDIForm1).FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+        Loop
+        Assert.NotNull(Main)
+        Main.Invoke(New Action(AddressOf StartAnswering))
+    End Sub
+
+    Public Function Ended(ByVal seconds As Integer) As Boolean
+        Return uiThread.Join(seconds * 1000)
+    End Function
+
+    Private Sub StartAnswering()
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, AddressOf AnswerBoxes
+        t.Start()
+    End Sub
+
+    Private Sub AnswerBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Messages.Add(CStr(text.GetValue(f)))
+                f.DialogResult = Answer
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs the action on the program's thread and hands back what it throws.</summary>
+    Public Sub Ui(ByVal action As Action)
+        Start()
+        Dim err As Exception = Nothing
+        Main.Invoke(New Action(Sub()
+                                   Try
+                                       action()
+                                   Catch ex As Exception
+                                       err = ex
+                                   End Try
+                               End Sub))
+        If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+
+    Public Function Ui(Of T)(ByVal f As Func(Of T)) As T
+        Dim result As T
+        Ui(Sub() result = f())
+        Return result
+    End Function
+
+End Module

@@ -11,7 +11,7 @@ Imports System.Threading
 ''' </summary>
 Public Module App
 
-    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ZalsaTorTests")
+    Public ReadOnly Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "work")
     Public ReadOnly Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
     Public Main As ZalsaTor.MDIForm1

@@ -88,22 +88,6 @@ Namespace Global.BradeRo.SupportObj.HeadInfo
             Throw New NotImplementedException()
         End Function
 
-        Public Function BuildTag(ByVal h As HeadInfo) As String
-            Throw New NotImplementedException()
-        End Function
-
-        Public Function PopulateHeadInfoFromTag(ByVal tagValue As Object) As HeadInfo
-            Throw New NotImplementedException()
-        End Function
-
-        Public Function ResetHeadInfo1() As HeadInfo
-            Throw New NotImplementedException()
-        End Function
-
-        Public Function GetHeadInfoDlis(ByVal eflrText As String, ByRef h As HeadInfo) As String
-            Throw New NotImplementedException()
-        End Function
-
     End Module
 
 End Namespace

@@ -41,7 +41,7 @@ Public Class frmHelp
         ' The reader is Nothing if opening failed, so it is closed only when it was created.
         If objMathfunctionFile IsNot Nothing Then objMathfunctionFile.Close()
     End Sub
-    Private Sub UxDoNotShowAgain_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub UxDoNotShowAgain_CheckedChanged(sender As Object, e As EventArgs) Handles UxDoNotShowAgain.CheckedChanged
 
         If UxDoNotShowAgain.Checked = True And Me.Text = "Please Note" Then
             'second version

@@ -293,6 +293,17 @@ Partial Public Class MDIForm1
         Bin2Textfrm.Label2.Visible = True
     End Sub
     Private Sub ShowPbmgzToTif()
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+        If PbmgzToTiffrm Is Nothing OrElse PbmgzToTiffrm.IsDisposed Then
+            PbmgzToTiffrm = New frmCollectCrvMnm
+            PbmgzToTiffrm.MdiParent = Me
+        End If
+        PbmgzToTiffrm.Text = "Convert Weatherford pbmgz files to tif"
+        PbmgzToTiffrm.uxConvertToTif.Visible = True
+        PbmgzToTiffrm.Show()
+        PbmgzToTiffrm.BringToFront()
     End Sub
     Private Sub ShowExtractQuery()
         For Each ChildForm As FORM In Me.MdiChildren

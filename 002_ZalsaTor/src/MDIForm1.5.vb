@@ -4,6 +4,7 @@ Partial Public Class MDIForm1
     Public Optionfrm As frmOptions
     Public Splicefrm As frmSpliceCurves
     Private Library2frm As frmLibrary2
+    Private Passwordfrm As frmPassword
     Private exiting As Boolean = False
 
     ''' <summary>
@@ -77,6 +78,98 @@ Partial Public Class MDIForm1
         End If
         Splicefrm.Show()
         Splicefrm.BringToFront()
+    End Sub
+
+    Private Sub ShowCollectRmfData()
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+        If CollectCrvMnmfrm Is Nothing OrElse CollectCrvMnmfrm.IsDisposed Then
+            CollectCrvMnmfrm = New frmCollectCrvMnm
+            CollectCrvMnmfrm.MdiParent = Me
+        End If
+        ' frmCollectCrvMnm picks its job by this exact caption, two leading spaces included.
+        CollectCrvMnmfrm.Text = "  Rm and Rmf data"
+        CollectCrvMnmfrm.Radio1.Text = "Collect the Rm, Rmt, Rmf and Rmft data with the UWI/API of each file into C:\BradeRo\CollectedRmfData.txt"
+        CollectCrvMnmfrm.Radio2.Text = "Add the Rm, Rmt, Rmf and Rmft data to each LAS file as curves"
+        CollectCrvMnmfrm.Radio1.Visible = True
+        CollectCrvMnmfrm.Radio2.Visible = True
+        CollectCrvMnmfrm.Show()
+        CollectCrvMnmfrm.lblInstruction.Visible = False
+        CollectCrvMnmfrm.BringToFront()
+    End Sub
+
+    Private Sub ShowRenameToUwiApi()
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+        If CollectCrvMnmfrm Is Nothing OrElse CollectCrvMnmfrm.IsDisposed Then
+            CollectCrvMnmfrm = New frmCollectCrvMnm
+            CollectCrvMnmfrm.MdiParent = Me
+        End If
+        CollectCrvMnmfrm.Text = "Change LAS file names to their UWI or API number"
+        CollectCrvMnmfrm.uxRemoveDashesFromFileName.Visible = True
+        CollectCrvMnmfrm.UxLookInUwiAndApi.Visible = True
+        CollectCrvMnmfrm.Show()
+        CollectCrvMnmfrm.lblInstruction.Visible = False
+        CollectCrvMnmfrm.BringToFront()
+    End Sub
+
+    Private Sub ShowCoreXlsToLas()
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+        If CoreXlsToLasfrm Is Nothing OrElse CoreXlsToLasfrm.IsDisposed Then
+            CoreXlsToLasfrm = New frmCoreXlsToLas
+            CoreXlsToLasfrm.MdiParent = Me
+        End If
+        CoreXlsToLasfrm.Show()
+        CoreXlsToLasfrm.BringToFront()
+    End Sub
+
+    Private Sub ShowModifyLasHeader()
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+        If ModifyLasHeaderfrm Is Nothing OrElse ModifyLasHeaderfrm.IsDisposed Then
+            ModifyLasHeaderfrm = New frmModifyLasHeader
+            ModifyLasHeaderfrm.MdiParent = Me
+        End If
+        ModifyLasHeaderfrm.Show()
+        ModifyLasHeaderfrm.BringToFront()
+    End Sub
+
+    Private Sub ShowOptions()
+        If Optionfrm Is Nothing OrElse Optionfrm.IsDisposed Then
+            Optionfrm = New frmOptions
+            Optionfrm.MdiParent = Me
+        End If
+        Optionfrm.Show()
+        Optionfrm.BringToFront()
+    End Sub
+
+    Private Sub ShowDbViewer()
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+        If DbViewerfrm Is Nothing OrElse DbViewerfrm.IsDisposed Then
+            DbViewerfrm = New frmDbViewer
+            DbViewerfrm.MdiParent = Me
+        End If
+        DbViewerfrm.Show()
+        DbViewerfrm.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' The library window opens only through the password window (ShowLibraryProcesses1a).
+    ''' </summary>
+    Private Sub ShowPassword()
+        If Passwordfrm Is Nothing OrElse Passwordfrm.IsDisposed Then
+            Passwordfrm = New frmPassword
+            Passwordfrm.MdiParent = Me
+        End If
+        Passwordfrm.Show()
+        Passwordfrm.BringToFront()
     End Sub
 
 End Class

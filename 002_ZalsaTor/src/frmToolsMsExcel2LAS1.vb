@@ -110,7 +110,7 @@ Public Class frmToolsMsExcel2LAS1
         EndFlag = False
         DataGridView1.Enabled = True
 
-        frmCoreXlsToLas.Visible = False
+        FrmToolsMsExcel2LAS.Visible = False
 
         DepthUnits1 = Nothing
         WholeLineA(1) = "~VERSION INFORMATION"

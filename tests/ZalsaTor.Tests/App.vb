@@ -3,6 +3,7 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: TestCollectionOrderer("ZalsaTor.Tests.RunOrder", "ZalsaTor.Tests")>
 
 ''' <summary>
 ''' Starts the program as ZalsaTor.exe does (My.MyApplication.Main) on its own thread, in a working
@@ -48,6 +49,7 @@ Public Module App
     Public Sub Start()
         If uiThread IsNot Nothing AndAlso uiThread.IsAlive Then Exit Sub
         If uiThread Is Nothing Then Prepare()
+        Dim before As ZalsaTor.MDIForm1 = Main
         Main = Nothing
         uiThread = New Thread(Sub() ZalsaTor.My.MyApplication.Main(New String() {}))
         uiThread.SetApartmentState(ApartmentState.STA)
@@ -55,7 +57,7 @@ Public Module App
         Dim until As Date = Now.AddSeconds(60)
         Do While Main Is Nothing AndAlso Now < until
             Thread.Sleep(100)
-            Main = Application.OpenForms.OfType(Of ZalsaTor.MDIForm1).FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+            Main = Application.OpenForms.OfType(Of ZalsaTor.MDIForm1).FirstOrDefault(Function(f) f IsNot before AndAlso f.IsHandleCreated AndAlso f.Visible)
         Loop
         Assert.NotNull(Main)
         Main.Invoke(New Action(AddressOf StartAnswering))
@@ -77,6 +79,9 @@ Public Module App
                 Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(CStr(text.GetValue(f)))
                 f.DialogResult = Answer
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                ' A folder or file dialog takes the path it was opened on.
+                f.DialogResult = DialogResult.OK
             End If
         Next
     End Sub
@@ -102,3 +107,15 @@ Public Module App
     End Function
 
 End Module
+
+''' <summary>
+''' The start test first and the exit test last: every test shares one running program.
+''' </summary>
+Public Class RunOrder
+    Implements ITestCollectionOrderer
+
+    Public Function OrderTestCollections(ByVal testCollections As IEnumerable(Of Abstractions.ITestCollection)) As IEnumerable(Of Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return testCollections.OrderBy(Function(c) If(c.DisplayName.EndsWith(".StartTests"), 0, If(c.DisplayName.EndsWith(".ExitTests"), 2, 1)))
+    End Function
+
+End Class

@@ -14,6 +14,11 @@ Public Class StartTests
         Assert.Contains("************************", log(0))
     End Sub
 
+End Class
+
+''' <summary>Runs last (see RunOrder): it ends the program.</summary>
+Public Class ExitTests
+
     <Fact>
     Public Sub FileExitEndsTheProgram()
         Ui(Sub() Main.MFileExit.PerformClick())

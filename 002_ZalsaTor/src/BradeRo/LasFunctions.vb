@@ -57,20 +57,37 @@ Namespace Global.BradeRo.SupportObj
             Throw New NotImplementedException()
         End Function
 
+        ''' <summary>
+        ''' Where the file name starts: after the last \ or /.
+        ''' </summary>
+        Private Shared Function NameStart(ByVal path As String) As Integer
+            Return Math.Max(path.LastIndexOf("\"c), path.LastIndexOf("/"c)) + 1
+        End Function
+
+        ''' <summary>
+        ''' The extension without its dot, or "" when the name has none.
+        ''' </summary>
         Public Shared Function FileExt(ByVal path As String) As String
-            Throw New NotImplementedException()
+            Dim name As String = FileNameWExt(path)
+            If name.LastIndexOf("."c) < 0 Then Return ""
+            Return name.Substring(name.LastIndexOf("."c) + 1)
         End Function
 
         Public Shared Function FileNameWExt(ByVal path As String) As String
-            Throw New NotImplementedException()
+            Return path.Substring(NameStart(path))
         End Function
 
         Public Shared Function FileName_NoExt(ByVal path As String) As String
-            Throw New NotImplementedException()
+            Dim name As String = FileNameWExt(path)
+            If name.LastIndexOf("."c) < 0 Then Return name
+            Return name.Substring(0, name.LastIndexOf("."c))
         End Function
 
+        ''' <summary>
+        ''' The folder part of the path with its closing separator, or "" for a bare name.
+        ''' </summary>
         Public Shared Function PathWithOutFilrName(ByVal path As String) As String
-            Throw New NotImplementedException()
+            Return path.Substring(0, NameStart(path))
         End Function
 
         Public Shared Function ChangeExtension(ByVal path As String, ByVal newExt As String) As String

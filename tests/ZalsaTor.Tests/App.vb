@@ -81,10 +81,15 @@ Public Module App
                 f.DialogResult = Answer
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
                 ' A folder or file dialog takes the path it was opened on.
-                f.DialogResult = DialogResult.OK
+                Dim open As Button = Buttons(f).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open" Or b.Text.Replace("&", "") = "Save")
+                If open Is Nothing Then f.DialogResult = DialogResult.OK Else open.PerformClick()
             End If
         Next
     End Sub
+
+    Private Function Buttons(ByVal c As Control) As IEnumerable(Of Button)
+        Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control).SelectMany(AddressOf Buttons))
+    End Function
 
     ''' <summary>Runs the action on the program's thread and hands back what it throws.</summary>
     Public Sub Ui(ByVal action As Action)

@@ -150,7 +150,7 @@ Public Class frmChangeExtension
             End If
         Next
         Dim newFile As String = LasFunctions.CreateTempNewFile(tempFile)
-        File.WriteAllLines(newFile, lines)
+        File.WriteAllText(newFile, Join(lines, vbCrLf) & vbCrLf)
         Return newFile
     End Function
 

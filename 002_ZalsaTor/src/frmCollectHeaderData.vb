@@ -40,6 +40,7 @@ Public Class frmCollectHeaderData
 
         mnems.Insert(0, "File")
         Using writer As New StreamWriter(fd.FileName)
+            writer.NewLine = vbCrLf
             writer.WriteLine(Join(mnems.Select(AddressOf CsvValue).ToArray(), ","))
             For Each row As Dictionary(Of String, String) In rows
                 writer.WriteLine(Join(mnems.Select(Function(m) CsvValue(If(row.ContainsKey(m), row(m), ""))).ToArray(), ","))

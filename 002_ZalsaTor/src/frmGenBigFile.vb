@@ -25,6 +25,7 @@ Public Class frmGenBigFile
         Dim bigFile As String = Path.Combine("C:\BradeRo\Output", LasFunctions.FileName_NoExt(tempFile) & "_big." & LasFunctions.FileExt(tempFile))
         Me.Cursor = Cursors.WaitCursor
         Using writer As New StreamWriter(bigFile)
+            writer.NewLine = vbCrLf
             For i As Integer = 0 To numLines - 1
                 If i < dataStart Then
                     writer.WriteLine(lines(i))

@@ -46,6 +46,7 @@ Public Class frmLasViewer
                 If count = 0 Then
                     part += 1
                     writer = New StreamWriter(LasFunctions.PathWithOutFilrName(path) & LasFunctions.FileName_NoExt(path) & "_" & part & "." & LasFunctions.FileExt(path))
+                    writer.NewLine = vbCrLf
                 End If
                 writer.WriteLine(myReader.ReadLine())
                 count += 1

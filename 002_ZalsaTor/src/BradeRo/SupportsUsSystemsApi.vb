@@ -40,7 +40,7 @@ Namespace Global.BradeRo.SupportObj
                     End If
                 Next
                 If Not tagAdded Then Return "Error..no ~W section, tag not added to " & path
-                File.WriteAllLines(tagged, lines)
+                File.WriteAllText(tagged, Join(lines.ToArray(), vbCrLf) & vbCrLf)
                 Return tagged
             Catch ex As Exception
                 Return "Error..tag not added to " & path & " " & ex.Message

@@ -15,6 +15,8 @@ Public Module App
     Public ReadOnly Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "work")
     Public ReadOnly Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
+    ''' <summary>When set, the next file or folder dialog is closed on this path instead.</summary>
+    Public DialogPath As String
     Public Main As ZalsaTor.MDIForm1
     Private uiThread As Thread
 
@@ -80,7 +82,16 @@ Public Module App
                 Messages.Add(CStr(text.GetValue(f)))
                 f.DialogResult = Answer
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
-                ' A folder or file dialog takes the path it was opened on.
+                ' A folder or file dialog takes the path it was opened on, or DialogPath (a file dialog
+                ' takes a close by any other way than its Open button for Cancel, unless told not to).
+                Dim owner As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                If DialogPath IsNot Nothing AndAlso TypeOf owner Is FolderBrowserDialog Then
+                    owner.SelectedPath = DialogPath
+                ElseIf DialogPath IsNot Nothing Then
+                    owner.FileName = DialogPath
+                    GetType(FileDialog).GetField("disable_form_closed_event", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(owner, True)
+                End If
+                DialogPath = Nothing
                 f.DialogResult = DialogResult.OK
             End If
         Next

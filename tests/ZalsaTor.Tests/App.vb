@@ -62,6 +62,10 @@ Public Module App
             Main = Application.OpenForms.OfType(Of ZalsaTor.MDIForm1).FirstOrDefault(Function(f) f IsNot before AndAlso f.IsHandleCreated AndAlso f.Visible)
         Loop
         Assert.NotNull(Main)
+        ' Load ends by showing the identifier and giving back the default cursor.
+        Do Until CBool(Main.Invoke(New Func(Of Boolean)(Function() Main.UxWellIdButton.Text <> "" AndAlso Main.Cursor Is Cursors.Default)))
+            Thread.Sleep(50)
+        Loop
         Main.Invoke(New Action(AddressOf StartAnswering))
     End Sub
 

@@ -7,9 +7,9 @@ Public Class SupportTests
     <Fact>
     Public Sub LineSplittersTakeRealHeaderLinesApart()
         ' Units with dots, a colon in the description, a time value, missing unit, value or colon.
-        Dim lines As String() = {"CALI.0.1IN   8.5 : Caliper", "RHOB.K/M3  : Bulk density: corrected",
+        Dim lines As String() = {"CALI.0.1IN   8.5 : Caliper", "RHOB .K/M3  : Bulk density: corrected",
                                  "TIME.HH:MM 12:30 : Time logged", "NULL. -999.25", "STRT.M 1000:", "VERS.   1.2: CWLS"}
-        Dim parts = lines.Select(Function(l) {LasFunctions.LftOfDot(LasFunctions.LftOfColon(l)).Trim,
+        Dim parts = lines.Select(Function(l) {LasFunctions.LftOfDot(LasFunctions.LftOfColon(l)),
                                               LasFunctions.LftOfSpace(LasFunctions.RtOfDot(LasFunctions.LftOfColon(l))),
                                               LasFunctions.RtOfSpace(LasFunctions.RtOfDot(LasFunctions.LftOfColon(l))).Trim,
                                               LasFunctions.RtOfColon(l).Trim}).ToArray()

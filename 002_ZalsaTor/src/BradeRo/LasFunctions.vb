@@ -27,11 +27,11 @@ Namespace Global.BradeRo.SupportObj
         End Sub
 
         ''' <summary>
-        ''' The text left of the first dot: the mnemonic of a header line. The whole text when it has
-        ''' no dot.
+        ''' The text left of the first dot without the spaces around it: the mnemonic of a header
+        ''' line ("FLD .", "RM  .OHMM"). The whole text, trimmed, when it has no dot.
         ''' </summary>
         Public Shared Function LftOfDot(ByVal s As String) As String
-            Return LeftPart(s, IndexOf(s, "."c))
+            Return LeftPart(s, IndexOf(s, "."c)).Trim
         End Function
 
         ''' <summary>

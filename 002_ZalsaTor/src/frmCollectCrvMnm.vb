@@ -503,10 +503,10 @@ nextFile:
                     Else
                         If uxRemoveDashesFromFileName.Checked = True Then
                         Else
-                            ' This needs at least 13 characters. A shorter identifier makes
+                            ' This needs at least 14 characters. A shorter identifier makes
                             ' Substring throw, and errCk1 marks the file faulty.
                             thisIdentifier = thisIdentifier.Substring(0, 2) & "-" & thisIdentifier.Substring(2, 3) & "-" & _
-                                thisIdentifier.Substring(4, 5) & "-" & thisIdentifier.Substring(9, 2) & "-" & thisIdentifier.Substring(11, 2)
+                                thisIdentifier.Substring(5, 5) & "-" & thisIdentifier.Substring(10, 2) & "-" & thisIdentifier.Substring(12, 2)
                         End If
                     End If
                 Else

@@ -16,19 +16,25 @@ Namespace Global.BradeRo.RoutineObj
         End Sub
 
         Public Sub AddLine(ByVal index As Integer, ByVal line As String)
-            Throw New NotImplementedException()
+            lines.Insert(index, line)
         End Sub
 
         Public Sub AddLine(ByVal line As String)
-            Throw New NotImplementedException()
+            lines.Add(line)
         End Sub
 
+        ''' <summary>
+        ''' The index value (column 0) of a row.
+        ''' </summary>
         Public Function DepthAt(ByVal row As Integer) As Double
-            Throw New NotImplementedException()
+            Return DataValueAt(0, row)
         End Function
 
-        Public Function DataValueAt(ByVal row As Integer, ByVal col As Integer) As Double
-            Throw New NotImplementedException()
+        ''' <summary>
+        ''' The value in column col of row row; the columns are parted by spaces.
+        ''' </summary>
+        Public Function DataValueAt(ByVal col As Integer, ByVal row As Integer) As Double
+            Return CDbl(Split(SupportObj.LasFunctions.TrimLine(CStr(lines(row))), " ")(col))
         End Function
 
     End Class

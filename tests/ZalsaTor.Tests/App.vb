@@ -17,6 +17,8 @@ Public Module App
     Public Answer As DialogResult = DialogResult.OK
     ''' <summary>When set, the next file or folder dialog is closed on this path instead.</summary>
     Public DialogPath As String
+    ''' <summary>When set, answers the next other modal window (a LogIn, say) and is cleared.</summary>
+    Public Modal As Action(Of Form)
     Public Main As ZalsaTor.MDIForm1
     Private uiThread As Thread
 
@@ -95,6 +97,10 @@ Public Module App
                 End If
                 DialogPath = Nothing
                 If open Is Nothing Then f.DialogResult = DialogResult.OK Else open.PerformClick()
+            ElseIf Modal IsNot Nothing AndAlso f.Modal AndAlso f.Visible Then
+                Dim act As Action(Of Form) = Modal
+                Modal = Nothing
+                act(f)
             End If
         Next
     End Sub

@@ -52,7 +52,7 @@ Partial Class frmSpliceCurves
         Me.DataGridView1.Size = New System.Drawing.Size(608, 320)
         Me.DataGridView1.TabIndex = 2
         Me.DataGridView1.AllowUserToAddRows = False
-        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.AllowUserToDeleteRows = False
         '
         'uxPlot
         '

@@ -3,8 +3,8 @@ Imports BradeRo.SupportObj.LasFunctions
 
 Public Class frmSpliceLogPlot
     ''' <summary>
-    ''' g is only set and disposed inside the Paint handler; PlotGrid, DrawLine, DrawScale and X2Pix
-    ''' all draw through this field.
+    ''' g is only set inside the Paint handler, to the paint's own Graphics; PlotGrid, DrawLine,
+    ''' DrawScale and X2Pix all draw through this field.
     ''' </summary>
     Dim g, g1 As Graphics
 
@@ -121,7 +121,7 @@ Public Class frmSpliceLogPlot
     ''' their scale headers are drawn over it.
     ''' </summary>
     Private Sub UxPicBox1_Paint(sender As Object, e As PaintEventArgs) Handles UxPicBox1.Paint
-        g = UxPicBox1.CreateGraphics
+        g = e.Graphics
         Call PlotGrid()
         Dim j As Integer
         For j = 0 To UBound(CurveSetUp)
@@ -130,7 +130,6 @@ Public Class frmSpliceLogPlot
             Call DrawLine(j)
             Call DrawScale(j)
         Next j
-        g.Dispose()
     End Sub
 
     ''' <summary>

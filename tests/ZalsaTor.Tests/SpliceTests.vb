@@ -1,0 +1,40 @@
+Imports System.Reflection
+
+''' <summary>
+''' The splice tool, opened as the plot window opens it (MDIForm1.ShowSpliceCurves), with its own
+''' Browse and Plot buttons.
+''' </summary>
+Public Class SpliceTests
+
+    <Fact>
+    Public Sub TheSpliceToolSetsUpTheCurvesOfALasFileAndPlotsThem()
+        App.Start()
+        Dim las As String = P("splice.las")
+        File.WriteAllText(las, L20)
+        Ui(Sub()
+               Main.ShowSpliceCurves()
+               App.DialogPath = las
+               Main.Splicefrm.uxBrowse.PerformClick()
+               Assert.Equal(las, Main.Splicefrm.UxFilePath.Text)
+               Dim curves = ZalsaTor.Module1.CurveSetUp
+               Assert.Equal({"GR.GAPI", "RHOB.K/M3"}, curves.Select(Function(c) c.CurveName))
+               Assert.Equal({0, 1}, curves.Select(Function(c) c.CurveIndex))
+               ' The scale runs over the values that are not the null.
+               Assert.Equal({50.0, 70.0, 2500.0, 2540.0}, {curves(0).Left, curves(0).Right, curves(1).Left, curves(1).Right})
+               Assert.Equal("GR.GAPI", Main.Splicefrm.DataGridView1.Rows(0).Cells("CurveName").Value)
+               Main.Splicefrm.uxPlot.PerformClick()
+               Dim plot As ZalsaTor.frmSpliceLogPlot = Last(Of ZalsaTor.frmSpliceLogPlot)()
+               Assert.Equal({las, "1000.0", "1002.0", "True"}, {plot.UxFileName.Text, plot.uxStart.Text, plot.uxStop.Text, plot.UxMetres.Text})
+               Dim data As BradeRo.RoutineObj.DataList = GetType(ZalsaTor.frmSpliceLogPlot).GetField("nDataList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(plot)
+               Assert.Equal("1002.0 70.0 2540", data.GetDataList()(4))
+               ' GR is drawn in red below the scale headers.
+               Using bmp As New Drawing.Bitmap(plot.UxPicBox1.Width, plot.UxPicBox1.Height)
+                   plot.UxPicBox1.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, bmp.Width, bmp.Height))
+                   Assert.Contains(Enumerable.Range(0, 200 * 200), Function(n) bmp.GetPixel(n Mod 200, 60 + n \ 200).ToArgb() = Drawing.Color.Red.ToArgb())
+               End Using
+               plot.Close()
+               Main.Splicefrm.Close()
+           End Sub)
+    End Sub
+
+End Class

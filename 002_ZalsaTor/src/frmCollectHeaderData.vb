@@ -31,7 +31,7 @@ Public Class frmCollectHeaderData
                 ElseIf inW And tmp <> "" And Not tmp.StartsWith("#") Then
                     Dim mnem As String = LasFunctions.LftOfDot(tmp).Trim
                     If Not mnems.Contains(mnem) Then mnems.Add(mnem)
-                    row(mnem) = Trim(LasFunctions.RtOfSpace(LasFunctions.RtOfDot(LasFunctions.LftOfColon(tmp))))
+                    row(mnem) = BradeRo.RoutineObj.Std.ValueOf(tmp)
                     If las12 And Array.IndexOf({"STRT", "STOP", "STEP", "NULL"}, mnem.ToUpper) < 0 Then row(mnem) = Trim(LasFunctions.RtOfColon(tmp))
                 End If
             Next

@@ -3307,4 +3307,20 @@ Other_Section:
         End Try
     End Function
 
+    ''' <summary>
+    ''' Ends a batch job of the tools: the files marked skipped leave the active list, the events
+    ''' log says done, and the user is told to save the results.
+    ''' </summary>
+    Public Sub EndOfBatch(ByVal anyErrors As Boolean)
+        If Not LasFunctions.UpdateWellList() Then
+            MessageBox.Show("...ERROR!..Problems updating file list")
+        End If
+        LasFunctions.PutInLogFile("...done!")
+        If anyErrors = False Then
+            MessageBox.Show("Done...See 'View/Events log' for details. REMEMBER to save the results if you are done.")
+        Else
+            MessageBox.Show("Done...Errors were encountered...See 'View/Events log' for details. REMEMBER to save the results if you are done.")
+        End If
+    End Sub
+
 End Module

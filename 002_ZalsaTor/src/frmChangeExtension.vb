@@ -71,17 +71,9 @@ Public Class frmChangeExtension
                 End If
             Next
         End If
-        If Not LasFunctions.UpdateWellList() Then
-            MessageBox.Show("...ERROR!..Problems updating file list")
-        End If
-        LasFunctions.PutInLogFile("...done!")
-        txtInput.Text = Join(wllist.GetWellList().ToArray(), vbCrLf)
         Me.Cursor = Cursors.Default
-        If anyErrors = False Then
-            MessageBox.Show("Done...See 'View/Events log' for details. REMEMBER to save the results if you are done.")
-        Else
-            MessageBox.Show("Done...Errors were encountered...See 'View/Events log' for details. REMEMBER to save the results if you are done.")
-        End If
+        EndOfBatch(anyErrors)
+        txtInput.Text = Join(wllist.GetWellList().ToArray(), vbCrLf)
     End Sub
 
     ''' <summary>

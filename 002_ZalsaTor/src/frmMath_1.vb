@@ -73,17 +73,8 @@ Public Class frmMath_1
         End If
 
         frmtimer1.Close()
-        If Not LasFunctions.UpdateWellList() Then
-            MessageBox.Show("...ERROR!..Problems updating file list")
-        End If
-        Call LasFunctions.PutInLogFile("...done!")
         Me.Cursor = Cursors.Default
-
-        If anyErrors = False Then
-            MessageBox.Show("Done...See 'View/Events log' for details. REMEMBER to save the results if you are done.")
-        Else
-            MessageBox.Show("Done...Errors were encountered...See 'View/Events log' for details. REMEMBER to save the results if you are done.")
-        End If
+        EndOfBatch(anyErrors)
     End Sub
 
     ''' <summary>

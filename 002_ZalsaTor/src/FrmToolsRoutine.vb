@@ -109,9 +109,7 @@ Public Class FrmToolsRoutine
                 End If
                 lines.Add(line)
             Next
-            Dim newFile As String = LasFunctions.CreateTempNewFile(tempFile)
-            File.WriteAllText(newFile, Join(lines.ToArray(), vbCrLf) & vbCrLf)
-            Return newFile
+            Return Std.Save(tempFile, lines)
         Catch ex As Exception
             Return "...Error " & ex.Message & "..file skipped"
         End Try

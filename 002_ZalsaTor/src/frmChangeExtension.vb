@@ -128,9 +128,9 @@ Public Class frmChangeExtension
         If oldChar = "tab" And newDlm = "SPACE" Then Return ConvertLas3TabToLas3Space(tempFile)
         If oldChar = "tab" Then oldChar = vbTab
         Dim newChar As String = If(newDlm = "TAB", vbTab, If(newDlm = "COMMA", ",", " "))
-        Dim lines() As String = File.ReadAllLines(tempFile)
+        Dim lines As List(Of String) = BradeRo.RoutineObj.Std.ReadLines(tempFile)
         Dim inData As Boolean = False
-        For i As Integer = 0 To lines.Length - 1
+        For i As Integer = 0 To lines.Count - 1
             Dim tmp As String = Trim(lines(i))
             If tmp.StartsWith("~") Then
                 inData = UCase(tmp) Like "~A*" Or UCase(tmp) Like "*_DATA*"
@@ -141,9 +141,7 @@ Public Class frmChangeExtension
                 lines(i) = ("DLM.  ".PadRight(15) & " " & newDlm).PadRight(60) & " :Delimitor"
             End If
         Next
-        Dim newFile As String = LasFunctions.CreateTempNewFile(tempFile)
-        File.WriteAllText(newFile, Join(lines, vbCrLf) & vbCrLf)
-        Return newFile
+        Return BradeRo.RoutineObj.Std.Save(tempFile, lines)
     End Function
 
     ''' <summary>

@@ -65,7 +65,10 @@ Public Class FrmToolsRoutine
             If tempFile Like "*skip*" Then Return tempFile
             headInfo1 = HeadInfo.GetHeadInfo2(tempFile)
         End If
-        If uxDepthStartStep.Checked Then
+        If uxDepthStartStep.Checked And headInfo1.Wrap = "YES" Then
+            ' DepthStartStep reads each data line as one depth, so a wrapped file passes over it.
+            LasFunctions.PutInLogFile("Check start, stop and step: passed over, the file is wrapped (tick Unwrap)")
+        ElseIf uxDepthStartStep.Checked Then
             LasFunctions.PutInLogFile("Check start, stop and step")
             tempFile = Std1.DepthStartStep(tempFile, headInfo1, message, True, False, Nothing, False, 5, 5)
             If tempFile Like "*skip*" Then Return tempFile

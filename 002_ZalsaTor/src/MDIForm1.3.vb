@@ -379,11 +379,11 @@ Partial Public Class MDIForm1
                             If Mid(DestinationDirOfSave, Len(DestinationDirOfSave), 1) = "\" Then
                                 newDestFileName = DestinationDirOfSave & LasFunctions.FileNameWExt(nWellList.GetWellList()(X).ToString())
                             Else
-                                newDestFileName = DestinationDirOfSave & "\" & LasFunctions.FileNameWExt(nWellList.GetWellList()(X).ToString())
+                                newDestFileName = Path.Combine(DestinationDirOfSave, LasFunctions.FileNameWExt(nWellList.GetWellList()(X).ToString()))
                             End If
 
                         Else 'in case there is a period in the name, even though it is not for an ext
-                            Dim arr1() As String = Split(nWellList.GetWellList()(X).ToString, "\")
+                            Dim arr1() As String = Split(LasFunctions.FileNameWExt(nWellList.GetWellList()(X).ToString), "\")
                             ' Only the text before the first period is kept, so C:\data\A12.005
                             ' becomes A12.las. Names such as A12.1.005 and A12.2.005 both map to
                             ' A12.las, and the later copy replaces the earlier one.
@@ -392,7 +392,7 @@ Partial Public Class MDIForm1
                             If Mid(DestinationDirOfSave, Len(DestinationDirOfSave), 1) = "\" Then
                                 newDestFileName = DestinationDirOfSave & arr2(0) & ".las"
                             Else
-                                newDestFileName = DestinationDirOfSave & "\" & arr2(0) & ".las"
+                                newDestFileName = Path.Combine(DestinationDirOfSave, arr2(0) & ".las")
                             End If
 
                         End If
@@ -492,8 +492,10 @@ Partial Public Class MDIForm1
 
     Private Sub MDIForm1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing the window and File > Exit both run CloseProgram.
+        ' Closing the window and File > Exit both run CloseProgram; a No to its question keeps
+        ' the window open.
         CloseProgram()
+        e.Cancel = Not exiting
 
     End Sub 'in 'MDIForm1.frm' Sub
 
@@ -628,7 +630,7 @@ Partial Public Class MDIForm1
                 If InputDir = 2 Then
                     Dim fileEntries() As String = Directory.GetFiles("C:\BradeRo\FaultyFiles")
                     For Each sourceFile As String In fileEntries
-                        FileCopy(sourceFile, Me.FolderBrowserDialog1.SelectedPath & "\" & LasFunctions.FileNameWExt(sourceFile))
+                        FileCopy(sourceFile, Path.Combine(Me.FolderBrowserDialog1.SelectedPath, LasFunctions.FileNameWExt(sourceFile)))
                     Next
                 ElseIf InputDir = 1 Then 'obe
                     SaveFilesMakingExtLas(Me.FolderBrowserDialog1.SelectedPath, InputDir)

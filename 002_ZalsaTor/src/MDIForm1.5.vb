@@ -91,7 +91,7 @@ Partial Public Class MDIForm1
         ' frmCollectCrvMnm picks its job by this exact caption, two leading spaces included.
         CollectCrvMnmfrm.Text = "  Rm and Rmf data"
         CollectCrvMnmfrm.Radio1.Text = "Collect the Rm, Rmt, Rmf and Rmft data with the UWI/API of each file into C:\BradeRo\CollectedRmfData.txt"
-        CollectCrvMnmfrm.Radio2.Text = "Add the Rm, Rmt, Rmf and Rmft data to each LAS file as curves"
+        CollectCrvMnmfrm.Radio2.Text = "Add the Rm, Rmt, Rmf and Rmft data to each LAS file as curves (the result keeps only the index curve and the new curves)"
         CollectCrvMnmfrm.Radio1.Visible = True
         CollectCrvMnmfrm.Radio2.Visible = True
         CollectCrvMnmfrm.Show()

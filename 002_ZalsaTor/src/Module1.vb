@@ -1377,6 +1377,7 @@ OtherSection:
 
 
 ending_out:
+            FileClose(LogChan)
         Catch ex As Exception
             MessageBox.Show(" Error ..." & Err.Description)
             FileClose(LogChan)

@@ -23,10 +23,14 @@ Public Class frmModifyLasHeader
         Me.Cursor = Cursors.WaitCursor
         For j As Integer = 0 To wllist.GetWellList().Count - 1
             LasFunctions.PutInLogFile(wllist.GetWellList()(j))
-            ' The part of the line left of the description is replaced, so an empty value gets one too.
-            Dim left As String = HeaderLineLeft(wllist.GetWellList()(j), section, mnem)
+            ' The part of the line left of the description is replaced, so an empty value gets one
+            ' too; LAS 1.x keeps a ~W text item right of the colon (as GetHeadInfo2 reads it).
+            Dim line As String = HeaderLine(wllist.GetWellList()(j), section, mnem)
+            Dim left As String = LasFunctions.LftOfColon(line)
             If left = Nothing Then
                 result = "...Error: no " & mnem & " line in " & section & "..file skipped"
+            ElseIf section.ToUpper = "~W" AndAlso Array.IndexOf({"STRT", "STOP", "STEP", "NULL"}, mnem.ToUpper) < 0 AndAlso HeadInfo.GetHeadInfo2(wllist.GetWellList()(j)).w_version Like "1.*" Then
+                result = Std1.FindReplace(wllist.GetWellList()(j), section, mnem, line, left & ": " & Trim(uxNewValue.Text))
             Else
                 result = Std1.FindReplace(wllist.GetWellList()(j), section, mnem, left, LasFunctions.LftOfDot(left) & "." & LasFunctions.LftOfSpace(LasFunctions.RtOfDot(left)) & "  " & Trim(uxNewValue.Text) & " ")
             End If
@@ -44,16 +48,16 @@ Public Class frmModifyLasHeader
     End Sub
 
     ''' <summary>
-    ''' "MNEM.UNIT  VALUE " of the mnemonic's line in the section, or Nothing when there is none.
+    ''' The mnemonic's line in the section, or Nothing when there is none.
     ''' </summary>
-    Private Function HeaderLineLeft(ByVal tempFile As String, ByVal section As String, ByVal mnem As String) As String
+    Private Function HeaderLine(ByVal tempFile As String, ByVal section As String, ByVal mnem As String) As String
         Dim inSection As Boolean = False
         For Each line As String In File.ReadLines(tempFile)
             Dim tmp As String = LasFunctions.TrimLine(line)
             If tmp.StartsWith("~") Then
                 inSection = tmp.ToUpper.StartsWith(section.ToUpper)
             ElseIf inSection And LasFunctions.LftOfDot(tmp).Trim.ToUpper = mnem.ToUpper Then
-                Return LasFunctions.LftOfColon(line)
+                Return line
             End If
         Next
         Return Nothing

@@ -242,9 +242,9 @@ Public Class frmSpliceLogPlot
             If CDbl(s(CurveSetUp(i).CurveIndex + 1)) = CDbl(CurveSetUp(i).Null) Then
                 noTK = True
             Else
-                ' di 0 and 2 draw no segment; X2Pix would otherwise read pt1x(di - 2) at a
+                ' di 0 has no point before it; X2Pix would otherwise read pt1x(di - 2) at a
                 ' negative index.
-                If di < 3 Then
+                If di < 1 Then
                     X2PixOut = 0
                     noTK = True
                 Else

@@ -116,8 +116,9 @@ Partial Public Class frmSumCurve
     ''' line's values and the ~P parameters, and resetValues puts the result in the new curve's
     ''' place. Elsewhere a new curve keeps its value of the line before, so an equation that names
     ''' its own curve gives a running sum. A new value is null where a value that the condition or
-    ''' the equation needs is null. Returns the new temp file, or a message with "file skipped";
-    ''' finalValues gets the new curves' last values.
+    ''' the equation needs is null, or where the result is not a finite number (Log10 of 0, say).
+    ''' Returns the new temp file, or a message with "file skipped"; finalValues gets the new
+    ''' curves' last values.
     ''' </summary>
     Friend Function AddCurves(ByVal tempFile As String, ByVal curveLines() As String, ByVal equations() As String,
                               ByVal condition As String, ByRef finalValues() As String) As String
@@ -138,6 +139,7 @@ Partial Public Class frmSumCurve
         Dim tmp As String
         Dim ok As String = "True"
         Dim result As String
+        Dim number As Double
         Dim k As Integer
 
         If headInfo1.c_SkipFileFlag Then Return "...Error: not a LAS file that can be read..file skipped"
@@ -182,7 +184,7 @@ Partial Public Class frmSumCurve
                     If ok = "True" Then result = replaceUnknowns(equations(k), crvMn, A1, paraMnem.ToArray(), paraVal.ToArray(), nullValue)
                     If result Like "ERROR*" Then
                         Return "..." & result & "..file skipped"
-                    ElseIf result = nullValue Then
+                    ElseIf result = nullValue OrElse (Double.TryParse(result, number) AndAlso (Double.IsNaN(number) OrElse Double.IsInfinity(number))) Then
                         tmp = tmp & " " & nullValue
                     Else
                         If ok = "True" Then

@@ -47,7 +47,7 @@ Public Class CheckAndFilterJobTests
 
     <Fact>
     Public Sub ChangeNullValueRewritesNullLineAndDataAndRefusesNonNumbers()
-        SelectNew(L20)
+        Dim names As String() = SelectNew(L20)
         Messages.Clear()
         Dim form As ZalsaTor.frmChangeNullValue = Nothing
         Ui(Sub()
@@ -63,6 +63,8 @@ Public Class CheckAndFilterJobTests
         Assert.Matches("NULL\.\s+-9999\s+:", text)
         Assert.Matches("1000.5\s+-9999\s+2510", text)
         Assert.DoesNotContain("-999.25", text)
+        ' The input file is closed again, so a later job can open it.
+        File.Open(names(0), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
         ' J2: the result is saved under its own name.
         Dim dest As String = Directory.CreateDirectory(Path.Combine(App.Folder, "savedNull")).FullName
         Dim name As String = LasFunctions.FileNameWExt(Wells()(0))
@@ -71,7 +73,7 @@ Public Class CheckAndFilterJobTests
                Main.MFileSaveAs.PerformClick()
                Last(Of ZalsaTor.frmHelp)().UxSaveFiles.PerformClick()
            End Sub)
-        Assert.Equal(text, File.ReadAllText(dest & "\" & name))
+        Assert.Equal(text, File.ReadAllText(Path.Combine(dest, name)))
     End Sub
 
     <Fact>
@@ -106,7 +108,7 @@ Public Class CheckAndFilterJobTests
                Main.selectedpath2 = dest
                help.UxSaveFiles.PerformClick()
            End Sub)
-        Assert.Equal(L20W, File.ReadAllText(dest & "\bad.las"))
+        Assert.Equal(L20W, File.ReadAllText(Path.Combine(dest, "bad.las")))
     End Sub
 
 End Class

@@ -35,17 +35,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub SaveCopiesTheActiveFilesToTheChosenFolder()
+    Public Sub SaveCopiesTheActiveFilesIntoTheChosenFolder()
         Dim names As String() = SelectNew("a", "b")
+        ' A numeric extension is saved as .las.
+        Dim w3 As String = Path.Combine(Path.GetDirectoryName(names(0)), "W3.005")
+        File.WriteAllText(w3, "c")
         Dim dest As String = Directory.CreateDirectory(Path.Combine(App.Folder, "saved")).FullName
         Ui(Sub()
+               Child(Of ZalsaTor.frmFileOpen)().SelectFiles(names.Concat({w3}).ToArray())
                Main.selectedpath2 = dest
                Main.ToolStripButton3.PerformClick()
                Child(Of ZalsaTor.frmHelp)().UxSaveFiles.PerformClick()
            End Sub)
-        ' The program joins folder and name with "\", an ordinary character under Mono.
-        Assert.Equal("b", File.ReadAllText(dest & "\f1.las"))
-        Assert.Equal(dest & "\f0.las", New BradeRo.SupportObj.WellList().GetWellList()(0))
+        Assert.Equal({"f0.las", "f1.las", "W3.las"}.Select(Function(n) Path.Combine(dest, n)), Wells())
+        Assert.Equal({"b", "c"}, {File.ReadAllText(Path.Combine(dest, "f1.las")), File.ReadAllText(Path.Combine(dest, "W3.las"))})
     End Sub
 
     <Fact>

@@ -41,6 +41,19 @@ Public Class MathTests
     End Sub
 
     <Fact>
+    Public Sub MathWritesTheNullWhereTheResultIsNotAFiniteNumber()
+        SelectNew(L20)
+        Ui(Sub()
+               Main.LogAnalysisToolStripMenuItem.PerformClick()
+               Dim form As ZalsaTor.frmMath_1 = Last(Of ZalsaTor.frmMath_1)()
+               form.uxNewCurve.Text = "LGR"
+               form.uxEquation.Text = "Log10('GR' - 60)"
+               form.uxContinue.PerformClick()
+           End Sub)
+        Assert.Equal({"-999.25", "-999.25", "-999.25", "0.69897", "1.00000"}, Values("LGR"))
+    End Sub
+
+    <Fact>
     Public Sub SumCurvesWhereBothConditionsHold()
         Dim form As ZalsaTor.frmSumCurve = SumCurves(False)
         Assert.Equal({"0", "-999.25", "60.00000", "125.00000", "125.00000"}, Values("SUM_GR"))

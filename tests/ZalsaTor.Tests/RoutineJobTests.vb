@@ -19,6 +19,19 @@ Public Class RoutineJobTests
     End Sub
 
     <Fact>
+    Public Sub RoutineProcessesPassAStillWrappedFileOverTheStartStopStepCheck()
+        SelectNew(L20W)
+        Ui(Sub()
+               Main.MToolsRoutine.PerformClick()
+               Dim f As ZalsaTor.FrmToolsRoutine = Last(Of ZalsaTor.FrmToolsRoutine)()
+               f.uxLas3ToLas2.Checked = False : f.uxUnwrap.Checked = False : f.uxArrange.Checked = False
+               f.uxContinue.PerformClick()
+           End Sub)
+        Assert.Equal(L20W, Result())
+        Assert.Contains("passed over, the file is wrapped", File.ReadAllText(P(LasFunctions.LogFile)))
+    End Sub
+
+    <Fact>
     Public Sub V4ExtractCurvesRewritesExponentialsAndText()
         Dim names As String() = SelectNew(L20.Replace("1001.0 60.0 2520", "1001.0 6.0E+01 abc"))
         Dim rewrite = Function(curves As String()) Ui(Function() Last(Of ZalsaTor.FrmToolsRoutine)().V4_ExtractCurves(names(0), HeadInfo.GetHeadInfo2(names(0)), curves))
@@ -65,7 +78,8 @@ GR.GAPI : {F}
 
     <Fact>
     Public Sub ModifyLasHeadingGivesEveryFileTheNewValue()
-        SelectNew(L20, L20W.Replace("UWI .    100010200304W500", "UWI ."), L30)
+        ' LAS 1.2 keeps the UWI right of the colon.
+        SelectNew(L20, L20W.Replace("UWI .    100010200304W500", "UWI ."), L30, L12)
         Ui(Sub()
                Main.CopyPasteAValueInLASToolStripMenuItem.PerformClick()
                Dim f As ZalsaTor.frmModifyLasHeader = Last(Of ZalsaTor.frmModifyLasHeader)()
@@ -76,7 +90,7 @@ GR.GAPI : {F}
                f.uxContinue.PerformClick()
            End Sub)
         Assert.Contains(Messages, Function(m) m.Contains("Please enter the section, the mnemonic and the new value"))
-        Assert.Equal({"100999999999W500", "100999999999W500"}, Wells().Select(Function(w) HeadInfo.GetHeadInfo2(w).w_uwi).ToArray())
+        Assert.Equal({"100999999999W500", "100999999999W500", "100999999999W500"}, Wells().Select(Function(w) HeadInfo.GetHeadInfo2(w).w_uwi).ToArray())
         Assert.True(File.Exists(P("C:\BradeRo\FaultyFiles") & "/f2.las"))
     End Sub
 

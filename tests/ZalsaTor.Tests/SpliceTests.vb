@@ -31,6 +31,10 @@ Public Class SpliceTests
                Using bmp As New Drawing.Bitmap(plot.UxPicBox1.Width, plot.UxPicBox1.Height)
                    plot.UxPicBox1.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, bmp.Width, bmp.Height))
                    Assert.Contains(Enumerable.Range(0, 200 * 200), Function(n) bmp.GetPixel(n Mod 200, 60 + n \ 200).ToArgb() = Drawing.Color.Red.ToArgb())
+                   ' Its first segment starts at GR 60, mid track 1: nothing red lies left of that.
+                   Dim track = Function(name As String) CInt(GetType(ZalsaTor.frmSpliceLogPlot).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(plot))
+                   Dim mid As Integer = (track("T1L") + track("T1R")) \ 2 - 2
+                   Assert.DoesNotContain(Enumerable.Range(0, mid * (bmp.Height - 60)), Function(n) bmp.GetPixel(n Mod mid, 60 + n \ mid).ToArgb() = Drawing.Color.Red.ToArgb())
                End Using
                plot.Close()
                Main.Splicefrm.Close()

@@ -20,7 +20,16 @@ End Class
 Public Class ExitTests
 
     <Fact>
-    Public Sub FileExitEndsTheProgram()
+    Public Sub ANoToTheUnsavedFilesQuestionKeepsTheWindowAndFileExitEndsTheProgram()
+        SelectNew("a")
+        GetType(ZalsaTor.MDIForm1).GetField("saved", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Main, False)
+        Messages.Clear()
+        App.Answer = DialogResult.No
+        Ui(Sub() Main.Close())
+        Assert.Equal({"The processed files have not been saved. Exit anyway?"}, Messages)
+        Assert.False(App.Ended(1))
+        Assert.True(Ui(Function() Main.Visible))
+        App.Answer = DialogResult.Yes
         Ui(Sub() Main.MFileExit.PerformClick())
         Assert.True(App.Ended(20))
     End Sub

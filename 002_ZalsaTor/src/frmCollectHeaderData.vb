@@ -21,8 +21,7 @@ Public Class frmCollectHeaderData
         For Each tempFile As String In wllist.GetWellList()
             Dim row As New Dictionary(Of String, String)
             Dim inW As Boolean = False
-            ' LAS 1.2 keeps the text of a ~W item, all but STRT, STOP, STEP and NULL, after the colon.
-            Dim las12 As Boolean = HeadInfo.GetHeadInfo2(tempFile).w_version Like "1*"
+            Dim version As String = HeadInfo.GetHeadInfo2(tempFile).w_version
             row("File") = tempFile
             For Each line As String In File.ReadLines(tempFile)
                 Dim tmp As String = LasFunctions.TrimLine(line)
@@ -32,7 +31,7 @@ Public Class frmCollectHeaderData
                     Dim mnem As String = LasFunctions.LftOfDot(tmp).Trim
                     If Not mnems.Contains(mnem) Then mnems.Add(mnem)
                     row(mnem) = BradeRo.RoutineObj.Std.ValueOf(tmp)
-                    If las12 And Array.IndexOf({"STRT", "STOP", "STEP", "NULL"}, mnem.ToUpper) < 0 Then row(mnem) = Trim(LasFunctions.RtOfColon(tmp))
+                    If HeadInfo.TextItemAfterColon(version, mnem) Then row(mnem) = Trim(LasFunctions.RtOfColon(tmp))
                 End If
             Next
             rows.Add(row)

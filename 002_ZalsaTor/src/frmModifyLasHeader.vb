@@ -29,7 +29,7 @@ Public Class frmModifyLasHeader
             Dim left As String = LasFunctions.LftOfColon(line)
             If left = Nothing Then
                 result = "...Error: no " & mnem & " line in " & section & "..file skipped"
-            ElseIf section.ToUpper = "~W" AndAlso Array.IndexOf({"STRT", "STOP", "STEP", "NULL"}, mnem.ToUpper) < 0 AndAlso HeadInfo.GetHeadInfo2(wllist.GetWellList()(j)).w_version Like "1.*" Then
+            ElseIf section.ToUpper = "~W" AndAlso HeadInfo.TextItemAfterColon(HeadInfo.GetHeadInfo2(wllist.GetWellList()(j)).w_version, mnem) Then
                 result = Std1.FindReplace(wllist.GetWellList()(j), section, mnem, line, left & ": " & Trim(uxNewValue.Text))
             Else
                 result = Std1.FindReplace(wllist.GetWellList()(j), section, mnem, left, LasFunctions.LftOfDot(left) & "." & LasFunctions.LftOfSpace(LasFunctions.RtOfDot(left)) & "  " & Trim(uxNewValue.Text) & " ")

@@ -133,7 +133,7 @@ Namespace Global.BradeRo.SupportObj.HeadInfo
                     ElseIf section = "W" Then
                         If mnem = "STEP" Then stepText = value
                         If mnem = "STRT" Then h.w_depth_units = unit.ToLower
-                        If h.w_version Like "1.*" AndAlso Not (mnem = "STRT" OrElse mnem = "STOP" OrElse mnem = "STEP" OrElse mnem = "NULL") Then
+                        If TextItemAfterColon(h.w_version, mnem) Then
                             value = LasFunctions.RtOfColon(line).Trim
                         End If
                         ReadWellLine(h, mnem, value)
@@ -168,6 +168,14 @@ Namespace Global.BradeRo.SupportObj.HeadInfo
             If s Like "~LOG_DEFINITION*" OrElse (s Like "~C*" AndAlso Not s Like "~CORE*") Then Return "C"
             If s Like "~A*" OrElse s Like "~LOG_DATA*" Then Return "A"
             Return "X"
+        End Function
+
+        ''' <summary>
+        ''' True where a ~W item keeps its value after the colon: in LAS 1.x, every mnemonic but
+        ''' STRT, STOP, STEP and NULL.
+        ''' </summary>
+        Public Function TextItemAfterColon(ByVal version As String, ByVal mnem As String) As Boolean
+            Return version Like "1.*" AndAlso Array.IndexOf({"STRT", "STOP", "STEP", "NULL"}, mnem.ToUpper) < 0
         End Function
 
         Private Sub ReadWellLine(ByRef h As HeadInfo, ByVal mnem As String, ByVal value As String)

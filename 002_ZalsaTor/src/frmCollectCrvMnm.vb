@@ -967,6 +967,7 @@ errCk1:
             'tab to output file name
             My.Computer.Keyboard.SendKeys(outFile, True)
             My.Computer.Keyboard.SendKeys("{ENTER}", True)
+            Timer1.Start()
 
             'When finished a dialog box will come up asking if you want to save changes
             'This is taken care of in a macro called SaveChanges which is a response to 

@@ -65,15 +65,14 @@ Public Class CheckAndFilterJobTests
         Assert.DoesNotContain("-999.25", text)
         ' The input file is closed again, so a later job can open it.
         File.Open(names(0), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
-        ' J2: the result is saved under its own name.
+        ' J2: the result is saved under the name of its input.
         Dim dest As String = Directory.CreateDirectory(Path.Combine(App.Folder, "savedNull")).FullName
-        Dim name As String = LasFunctions.FileNameWExt(Wells()(0))
         Ui(Sub()
                Main.selectedpath2 = dest
                Main.MFileSaveAs.PerformClick()
                Last(Of ZalsaTor.frmHelp)().UxSaveFiles.PerformClick()
            End Sub)
-        Assert.Equal(text, File.ReadAllText(Path.Combine(dest, name)))
+        Assert.Equal(text, File.ReadAllText(Path.Combine(dest, "f0.las")))
     End Sub
 
     <Fact>

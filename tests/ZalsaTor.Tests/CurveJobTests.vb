@@ -36,6 +36,7 @@ M GAPI K/M3
             Do Until Messages.Contains("Done") OrElse Now > until
                 Threading.Thread.Sleep(100)
             Loop
+            Assert.Equal("f0.las", LasFunctions.FileNameWExt(Wells().Single()))
             Dim h As HeadInfo = Head()
             Assert.Equal({"DEPT.M,GR.GAPI,RHOB.K/M3", "1000", "1001", "0.5"}, {h.Curves, h.strStart, h.strStop, CStr(h.DepthStep)})
             Assert.Equal(If(useDonor, "ACME OIL", "na"), h.w_company_name)
@@ -75,7 +76,7 @@ M GAPI K/M3
     <Fact>
     Public Sub RemoveCurvesFromAWrappedFileKeepsItWrappedAndCleansTheTempFolder()
         SelectNew(L20W)
-        Dim before As Integer = Directory.GetFiles(P(LasFunctions.TempFolder)).Length
+        Dim before As Integer = Directory.GetFiles(P(LasFunctions.TempFolder), "*", SearchOption.AllDirectories).Length
         Try
             Ui(Sub()
                    Main.flgReduceTemp = True
@@ -91,7 +92,7 @@ M GAPI K/M3
         Assert.Equal({"DEPT.M,GR.GAPI", "YES"}, {h.Curves, h.Wrap})
         Assert.Matches("1000.5\s*\r\n\s*-999.25\s*\r\n1001.0", Result())
         ' Unwrapped, stripped and wrapped copies were made on the way; only the result is left.
-        Assert.Equal(before + 1, Directory.GetFiles(P(LasFunctions.TempFolder)).Length)
+        Assert.Equal(before + 1, Directory.GetFiles(P(LasFunctions.TempFolder), "*", SearchOption.AllDirectories).Length)
     End Sub
 
     <Fact>
@@ -178,8 +179,12 @@ M GAPI K/M3
     <Fact>
     Public Sub RenameFilesToTheirUwiOrApi()
         For Each id As String In {"UWI", "API"}
-            SelectNew(L20, L20W)
+            ' Names that no earlier test gave, so both results get one temp folder, as after a start.
+            Dim names As String() = SelectNew(L20, L20W)
+            Dim fresh As String() = names.Select(Function(n) n.Replace(".las", id & ".las")).ToArray()
+            For i As Integer = 0 To 1 : File.Move(names(i), fresh(i)) : Next
             Ui(Sub()
+                   Last(Of ZalsaTor.frmFileOpen)().SelectFiles(fresh)
                    Main.UxWellIdButton.SelectedItem = id
                    Main.RenameLASFilesToUWIAPIToolStripMenuItem.PerformClick()
                    Last(Of ZalsaTor.frmCollectCrvMnm)().UxContinue.PerformClick()

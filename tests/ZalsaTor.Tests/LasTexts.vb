@@ -139,9 +139,9 @@ GR  .GAPI :
         Return File.ReadAllText(Wells()(0))
     End Function
 
-    ''' <summary>A temp name made from f{i}.las of SelectNew is f{i}_{n}.las.</summary>
+    ''' <summary>The names of the files on the active list without their extension.</summary>
     Public Function Stems() As String()
-        Return Wells().Select(Function(w) LasFunctions.FileNameWExt(w).Split("_"c, "."c)(0)).ToArray()
+        Return Wells().Select(AddressOf LasFunctions.FileName_NoExt).ToArray()
     End Function
 
 End Module

@@ -239,22 +239,22 @@ Namespace Global.BradeRo.SupportObj
         End Sub
 
         ''' <summary>
-        ''' A path no file has and no caller was given yet, in the temp folder, for the result of a
-        ''' step on path: the name of the file the chain of steps started from, "_" and a number,
-        ''' ".las". The file itself is not made.
+        ''' A path for the result of a step on path: the name of the file the chain of steps started
+        ''' from, with ".las", in the temp folder's subfolder n, n the smallest number whose path no
+        ''' file has and no caller was given yet. The subfolder is made; the file itself is not.
         ''' </summary>
         Public Shared Function CreateTempNewFile(ByVal path As String) As String
             Dim first As String = path
             Do While madeFrom.ContainsKey(first)
                 first = madeFrom(first)
             Loop
-            Directory.CreateDirectory(TempFolder)
             Dim n As Integer = 0
             Dim newFile As String
             Do
                 n += 1
-                newFile = IO.Path.Combine(TempFolder, FileName_NoExt(first) & "_" & n & ".las")
+                newFile = IO.Path.Combine(TempFolder, CStr(n), FileName_NoExt(first) & ".las")
             Loop While File.Exists(newFile) OrElse madeFrom.ContainsKey(newFile)
+            Directory.CreateDirectory(IO.Path.GetDirectoryName(newFile))
             madeFrom(newFile) = path
             Return newFile
         End Function

@@ -31,11 +31,10 @@ M GAPI K/M3
                    f.uxRadApplyToAll.Checked = useDonor
                    If useDonor Then f.uxHeaderSource.Text = donor
                    f.cmdContinue.PerformClick()
+                   ' The conversion runs on a thread of its own; showing lbl1 is its last step.
+                   WaitOffThread(Function() f.lbl1.Visible)
                End Sub)
-            Dim until As Date = Now.AddSeconds(20)
-            Do Until Messages.Contains("Done") OrElse Now > until
-                Threading.Thread.Sleep(100)
-            Loop
+            Assert.Equal({"Done"}, Messages)
             Assert.Equal("f0.las", LasFunctions.FileNameWExt(Wells().Single()))
             Dim h As HeadInfo = Head()
             Assert.Equal({"DEPT.M,GR.GAPI,RHOB.K/M3", "1000", "1001", "0.5"}, {h.Curves, h.strStart, h.strStop, CStr(h.DepthStep)})

@@ -671,7 +671,7 @@ nextSection:
                                         ReadLineComponents(tempstring, mycount2)
                                         Select Case mnem1
                                             Case "VERS"
-                                                tempVal = Val(value1)
+                                                vervalue = Val(value1)
                                                 If vervalue = 3 Then
                                                     If verline = True Then
                                                         errorstring = errorstring & "...ERROR! more than one VERS line found in ~V section" & vbCrLf
@@ -1322,7 +1322,7 @@ nextSection:
                                             End If
                                             Select Case mnem1
                                                 Case "VERS"
-                                                    tempVal = Val(value1)
+                                                    vervalue = Val(value1)
                                                     If vervalue = 1.2 Or vervalue = 2.0 Then
                                                         If verline = True Then
                                                             errorstring = errorstring & "...ERROR! more than one VERS line found in ~V section" & vbCrLf
@@ -1803,7 +1803,7 @@ eofl:
                     ' String.Trim also strips tabs, while VB Trim on the 1.2/2.0 path strips only
                     ' spaces.
                     strm = strm.Trim
-                    If headinfo1.w_dlm = " " Then
+                    If headinfo1.w_dlm = " " OrElse headinfo1.w_dlm = vbNullString Then
                         strm = SuperTrim(strm)
                     End If
                 Else
@@ -2452,6 +2452,7 @@ steball:
         Do   'Creates loop to certify each file in input list
 
             pERR1 = False
+            fileVersionFlag = 0
             rDepthUnits = Nothing
             Application.DoEvents()
             ' Progress counts the current file as done. Example: the 3rd of 8 files gives 37.5,

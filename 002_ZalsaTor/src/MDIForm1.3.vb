@@ -204,6 +204,7 @@ Partial Public Class MDIForm1
         FileOpen(foo, "C:\BradeRo\Help\Preferences.txt", OpenMode.Input)
 
         Dim strLine As String
+        Try
         Do While EOF(foo) <> True
             strLine = GetOptionLine(CShort(foo))
             strLine = strLine.Trim
@@ -257,6 +258,10 @@ Partial Public Class MDIForm1
             End Select
 
         Loop
+        Catch
+            FileClose(foo)
+            Throw
+        End Try
 
         ' Faulty files are deleted only when the preference line asks, once per start; the folder
         ' itself is kept.
@@ -301,7 +306,7 @@ Partial Public Class MDIForm1
         Dim dirList As System.IO.FileInfo() = tempLoc.GetFiles("*.*")
         ' Both lists are read before the Try, so only deletion errors are caught and logged. Any
         ' such error stops the emptying and leaves the remaining files.
-        Dim subDirList As System.IO.DirectoryInfo() = tempLoc.GetDirectories("*.*", SearchOption.AllDirectories)
+        Dim subDirList As System.IO.DirectoryInfo() = tempLoc.GetDirectories("*.*", SearchOption.TopDirectoryOnly)
 
         Try
 
@@ -365,7 +370,7 @@ Partial Public Class MDIForm1
                     ' X + 1 counts the item being worked on, so with 4 files the bar shows 25, 50,
                     ' 75, then 100.
                     Timerfrm.ProgressBar1.Value = CInt((X + 1) / listCount * 100)
-                    message = nWellList.GetWellList()(X).ToString
+                    message = Convert.ToString(nWellList.GetWellList()(X))
                     Timerfrm.uxworkingOn.Text = message
                     Timerfrm.Refresh()
 

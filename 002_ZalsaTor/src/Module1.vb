@@ -220,6 +220,8 @@ Next_Two:
                                 If Err.Number <> 57 Then
                                     If uwi <> Nothing Then
                                         Rename("C:\BradeRo\unzip\" & f.Name, "C:\BradeRo\Unzip\" & uwi & "_" & f.Name)
+                                        f = New FileInfo("C:\BradeRo\Unzip\" & uwi & "_" & f.Name)
+                                        GoTo Out20
 
                                     Else
 
@@ -260,11 +262,11 @@ Out20:
 
                         If uwi <> Nothing Then
                             ' With a uwi, the name is prefix, counter, "_", uwi, "_" and the
-                            ' space-free name. The next branch puts the original name straight
-                            ' after the counter.
+                            ' space-free name. The next branch puts "_" and the space-free name
+                            ' straight after the counter.
                             NewName = temp2Location & "\" & x & Z1 & "_" & uwi & "_" & newName3
                         ElseIf extension = "las" Or extension = "dlis" Or extension = "pds" Or extension = "tif" Or extension = "tiff" Or extension = "pdf" Then
-                            NewName = temp2Location & "\" & x & Z1 & f.Name
+                            NewName = temp2Location & "\" & x & Z1 & "_" & newName3
                         Else
                             tempFile = tempFile & "ERROR ..no uwi/api in path of file: " & f.FullName
                             PutInLogFile(tempFile)
@@ -301,8 +303,6 @@ Next_Two3:
                         If uwi Like "*error*" Then
                             uwi = Std1.UWI_Wizard1(ext, 0)
                             If uwi Like "*error*" Then uwi = Nothing
-                        Else
-                            uwi = Nothing
                         End If
 
                     Else
@@ -311,7 +311,7 @@ Next_Two3:
                         uwi = GetUwi_KS(ext)
                     End If
 
-                    lengthOfRefnum = uwi.Length + 1
+                    If uwi <> Nothing Then lengthOfRefnum = uwi.Length + 1
                     If uwi <> Nothing Then
                         NewName = temp2Location & "\" & uwi & "_" & Replace(FileNameWExt(ext), " ", "")
                     ElseIf extension = "las" Or extension = "dlis" Or extension = "pds" Or extension = "tif" Or extension = "tiff" Or extension = "pdf" Then
@@ -335,8 +335,6 @@ Next_Two3:
                         AddToFaultyFileList(ext, FileNameWExt(ext))
                         GoTo Out
                     End If
-
-                    Rename(ext, NewName)
 
                 End If 'finished processing file whehther it is a zip file or not.
 
@@ -1749,12 +1747,12 @@ action:
                             If headInfo1.Wrap.ToUpper.Trim = "NO" Then
                                 SaveLineC(tempfile1, F2, tmp1, "#1 " & c4)
                             Else 'wrap
-                                SaveLineC(tempfile1, F2, tmp1, "#1 " & Mid(c4, 1, 15))
+                                SaveLineC(tempfile1, F2, tmp1, "#1 " & Mid(c4, 1, 14))
                                 ' The slicing counts six 17-character names per line (6 × 17 =
                                 ' 102), which is the width PadNum 16 gives.
                                 For t8 As Integer = 0 To Math.Round((c3 - 1) / 6)
                                     Dim t9 = t8 * 102
-                                    SaveLineC(tempfile1, F2, tmp1, "#1" & Mid(c4, 17 + t9, t9 + 102))
+                                    SaveLineC(tempfile1, F2, tmp1, "#1" & Mid(c4, 15 + t9, 102))
                                 Next
                             End If
                             'saves the end of the ~a section to the temp file
@@ -2064,6 +2062,7 @@ Next_V:
                                         Else
                                             ' A non-comment ~V line without a colon rejects the
                                             ' file.
+                                            FileClose(LogChan)
                                             Return ("_ skip file")
                                         End If
 
@@ -2096,8 +2095,8 @@ Next_V:
                             Case "A"
                                 'add the new curve to the file
                                 SaveLineC(newTempFile, F2, tmp1, lineOfText) ' save ~a line
-                                ' Data lines are copied as read; blank lines and lines starting
-                                ' with # are left out.
+                                ' Data lines are copied with a zero value appended; blank lines
+                                ' and lines starting with # are left out.
                                 While Not EOF(LogChan)
                                     lineOfText = LineInput(LogChan)      'Get the current line in the file
                                     newTempText = lineOfText
@@ -2105,7 +2104,7 @@ Next_V:
                                     If newTempText = Nothing Then GoTo next1 'an empty line is not a value
                                     char1 = Mid$(lineOfText, 1, 1)
                                     If char1 = "#" Then Continue While
-                                    SaveLineC(newTempFile, F2, tmp1, newTempText)  'save the rest
+                                    SaveLineC(newTempFile, F2, tmp1, newTempText & " 0")  'save the rest
 next1:
                                 End While
 
@@ -2205,7 +2204,7 @@ next1:
         ' NewIndex decides whether the new index runs up or down.
         While Not EOF(LogChan)
             lineOfText = LineInput(LogChan)
-            STEP1 = lineOfText
+            If lineOfText <> Nothing Then STEP1 = lineOfText
         End While
         FileClose(LogChan)
         If lineOfText = Nothing Then lineOfText = STEP1
@@ -2273,6 +2272,7 @@ SecondSection:
                                         If lineOfText.Contains(":") Then
                                             SaveLineC(newTempFile, F2, tmp1, STEP1)
                                         Else
+                                            FileClose(LogChan)
                                             Return ("_ skip file")
                                         End If
 
@@ -2350,7 +2350,7 @@ GoTo SecondSection
                                 While Not EOF(LogChan)
                                     lineOfText = LineInput(LogChan)      'Get the current line in the file
                                     lineOfText = TrimLine(lineOfText)
-                                    If STEP1 = Nothing Then GoTo next1   ' if STEP1 empty
+                                    If lineOfText = Nothing Then GoTo next1   ' if line empty
                                     char1 = Mid$(lineOfText, 1, 1) ' this is first letter on line if it is # go to next line 
                                     If char1 = "#" Then Continue While ' skip processing line
                                     tmp2 = Split(SuperTrim(lineOfText), " ")
@@ -2590,6 +2590,7 @@ GoTo SecondSection
 
                                             SaveLineC(newTempFile, F2, tmp1, STEP1)
                                         Else
+                                            FileClose(LogChan)
                                             Return ("_ skip file")
                                         End If
 
@@ -2941,6 +2942,7 @@ Next_V:
                                         If newTempText.Contains(":") Then
                                             SaveLineC(newTempFile, F2, tmp1, lineOfText)
                                         Else
+                                            FileClose(LogChan)
                                             Return ("_ skip file")
                                         End If
                                     End If

@@ -21,7 +21,9 @@ Public Class TocrTestFrm
         uxPath.Text = fd.FileName.ToString
 
         ' Create an image file
+        Dim oldImage As Image = uxPictureBox1.BackgroundImage
         uxPictureBox1.BackgroundImage = Image.FromFile(uxPath.Text)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
       Catch ex As Exception
         MessageBox.Show("Cannot read file from disk. Original error: " _

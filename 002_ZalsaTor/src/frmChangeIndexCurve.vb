@@ -287,6 +287,7 @@ OI3:
 
 
         Catch ex As Exception
+            FileClose(ffile)
             MessageBox.Show("Error ..." & Err.Description)
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -399,10 +400,10 @@ OI3:
                 Exit Sub
             End Try
 
-            ' The step is negated unless depth increases and the step is positive. For example,
+            ' The step is negated unless its sign already follows the depth direction. For example,
             ' start 2000, stop 1000 and step 0.5 become -0.5, and the text box shows "-0.5". A
             ' step of 0 stays 0, so the check further down still applies.
-            If HeadInfo1.DepthStop > HeadInfo1.DepthStart And NewStep > 0 Then
+            If (HeadInfo1.DepthStop > HeadInfo1.DepthStart And NewStep > 0) Or (HeadInfo1.DepthStop < HeadInfo1.DepthStart And NewStep < 0) Then
             Else
                 NewStep = -1.0 * NewStep
 
@@ -586,7 +587,8 @@ OI3:
 
         End With
 
-        ' This runs even when the dialog is cancelled, and reloads whatever path the box holds.
+        ' This runs even when the dialog is cancelled, and reloads whatever path the box holds, if any.
+        If uxFilePath.Text = Nothing Then Exit Sub
         nWellList.AddWell(uxFilePath.Text)
         PopulateList()
 

@@ -95,7 +95,7 @@ Public Class frmChangeLasCurveMnm
         Do While Not EOF(num_file)
             sLine = LineInput(num_file)
 
-            sLine.Replace(vbTab, " ")
+            sLine = sLine.Replace(vbTab, " ")
             templine = SuperTrim(sLine)
 
             stemp = Split(templine, "'")
@@ -131,7 +131,7 @@ L1:
         j = 0
         Do While Not EOF(num_file)
             sLine = LineInput(num_file)
-            sLine.Replace(vbTab, " ")
+            sLine = sLine.Replace(vbTab, " ")
             templine = SuperTrim(sLine)
 
             stemp = Split(templine, "'")
@@ -157,13 +157,13 @@ L1:
     Private Function hasUnprintables(ByVal tempString As String) As Boolean
         Dim i As Integer
         Dim ascval As Integer
-        For i = 1 To tempString.Length - 1
+        For i = 1 To tempString.Length
             ascval = Asc(Mid$(tempString, i, 1))
             If ascval < 32 Or ascval > 126 Then
                 Return True
             End If
-            Return False
         Next
+        Return False
     End Function
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim i As Integer
@@ -385,6 +385,12 @@ NEXTFILE:
                         GoTo EndProc
                     End If
                     oldfile = ChangeLasCurves(fname, ReplaceCurve, uxPreserveOriginalCurve.Checked) 'oldfile = file to be worked on
+                    If oldfile Like "*skip*" Then
+                        SaveFaultyFile(fname)
+                        oldfile = FList.GetWellList(i) & "_file_skipped"
+                        FList.ReplaceWell(i, oldfile)
+                        GoTo SkipTheFile
+                    End If
                     ' Rewritten files are temp names. Copying to a same-named .las and deleting
                     ' the temp puts the result under a LAS extension in the same folder.
                     If LCase(FileExt(oldfile)).ToUpper <> "LAS" Then
@@ -394,13 +400,6 @@ NEXTFILE:
                         oldfile = newfile
                     End If
                     FList.ReplaceWell(i, oldfile)
-
-                    If oldfile Like "ERR*" Then
-                        SaveFaultyFile(fname)
-                        oldfile = FList.GetWellList(i) & "_file_skipped"
-                        FList.ReplaceWell(i, oldfile)
-                        GoTo SkipTheFile
-                    End If
                 ElseIf isExtract Then
                     PutInLogFile("Extract curves")
                     timerForm.Text = "Extract curves"
@@ -506,7 +505,7 @@ L3:
                 SaveFaultyFile(fname)
                 issue = FList.GetWellList(i) & "_file_skipped"
                 FList.ReplaceWell(i, issue)
-                GoTo SkipTheFile
+                Resume SkipTheFile
             End If
         End If
 
@@ -602,6 +601,11 @@ NEXTLINE:
 startC:
                         SaveLineC(stempfile, newnum, newline, sLine)
 FindNextLine:
+                        If EOF(num_file) Then
+                            FileClose(num_file)
+                            PutInLogFile("Error...no data section")
+                            Return "Error...no data section...file skipped"
+                        End If
                         sLine = LineInput(num_file)
                         templine = TrimLine(sLine)
                         If sLine = Nothing Then
@@ -783,7 +787,11 @@ FindNextLine:
                     End If
                     ' The kept-curve count is stored in headerinfo, which is passed on to
                     ' WrapFile.
-                    headerinfo.NumCurves = coldex
+                    If Me.Text = "Remove curves from LAS files" Then
+                        headerinfo.NumCurves = coldex + 1
+                    Else
+                        headerinfo.NumCurves = coldex
+                    End If
 
                     ' The ~A branch reads to end of file, so the outer loop ends here.
                     Exit Do
@@ -1189,6 +1197,7 @@ NXTLINE:
                     End Using
 
                     ' Table parsing splits on vbCrLf, so LF line ends are converted first.
+                    s = Replace(s, vbCrLf, vbLf)
                     s = Replace(s, vbLf, vbCrLf)
 
                     uxScript.Text = s

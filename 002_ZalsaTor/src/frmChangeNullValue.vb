@@ -51,9 +51,9 @@ Class frmChangeNullValue
 
             uxContinue.Enabled = False
             result = ChangeNullValue(wllist.GetWellList()(j), newNullValue)
-            ' A result containing "Err" marks a failed change; the file is saved aside and its
-            ' list entry is renamed as skipped.
-            If result Like "*Err*" Then
+            ' A result containing "Err" that is not a file marks a failed change; the file is saved
+            ' aside and its list entry is renamed as skipped.
+            If result Like "*Err*" AndAlso Not IO.File.Exists(result) Then
                 Call LasFunctions.PutInLogFile("...ERROR .." & result & vbCrLf & "   File skipped.")
                 anyErrors = True
                 Call LasFunctions.SaveFaultyFile(wllist.GetWellList()(j))
@@ -62,7 +62,7 @@ Class frmChangeNullValue
                 GoTo ContinueJ
             End If
             result = ArrangeLasHeader(result)
-            If result Like "*err*" Then
+            If result Like "*err*" AndAlso Not IO.File.Exists(result) Then
                 Call LasFunctions.PutInLogFile(result)
                 Call LasFunctions.SaveFaultyFile(wllist.GetWellList()(j))
                 wllist.ReplaceWell(j, wllist.GetWellList()(j) & "file_skipped")

@@ -59,10 +59,15 @@ Public Class frmCoreXlsToLas
         ipfn = uxTextBox1.Text
         ' The conversion step works on a fixed temporary copy, so the chosen spreadsheet is never
         ' opened or altered directly.
-        FileCopy(ipfn, "C:\BradeRo\Temp\Temp.xls")
-        ' Clears attributes copied from the source, such as read-only, so a later run can
-        ' overwrite this temporary copy.
-        SetAttr("C:\BradeRo\Temp\Temp.xls", vbNormal)
+        Try
+            FileCopy(ipfn, "C:\BradeRo\Temp\Temp.xls")
+            ' Clears attributes copied from the source, such as read-only, so a later run can
+            ' overwrite this temporary copy.
+            SetAttr("C:\BradeRo\Temp\Temp.xls", vbNormal)
+        Catch ex As Exception
+            MessageBox.Show("The input file could not be copied:" + vbNewLine + ex.Message, "Copy failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         ' A closed form is disposed and cannot be shown again, so a new one is created only when
         ' none exists or the last was closed.
         If (CoreXlsToLas1frm Is Nothing OrElse CoreXlsToLas1frm.IsDisposed) Then

@@ -413,7 +413,7 @@ Public Class frmCoreXlsToLas1
             ' With a zero step the samples keep their own depths, so the stop is the last top.
             If NewStep = 0 Then
                 NewStop = Math.Round(DepthStop, 5)
-            ElseIf DataGridView1(DCol(2), DRow(2)).Value Is Nothing Then
+            ElseIf DataGridView1(DCol(2), DRow(2)).Value Is Nothing OrElse IsDBNull(DataGridView1(DCol(2), DRow(2)).Value) Then
                 NewStop = DepthStop + NewStep
             Else
                 ' Stop is the bottom of the last sample measured from DepthStart in whole steps,
@@ -461,7 +461,7 @@ Public Class frmCoreXlsToLas1
                 ' inData needs one row per source row of this well (DRow(2) - DRow(1) + 1),
                 ' indexed from 1, and has room for II + 100 rows. With a zero step II is fixed at
                 ' 1000.
-                II = CInt(Math.Abs(DRow(2) - DRow(1)) / Math.Abs(NewStep))
+                II = Math.Abs(DRow(2) - DRow(1)) + 1
             End If
             ' Columns follow DCol. inData(r, 1) is the top depth, inData(r, 2) is the sample
             ' length when the step is not zero, and column 0 (the well id) stays empty.
@@ -477,6 +477,7 @@ Public Class frmCoreXlsToLas1
                     'If the string is totally empty or has just a space or alphabetic null marker, it;s assigned a nullvalue.
                     If IsNumeric(tmpstring) = False Then
                         dataGridText = NullValue.ToString()
+                        GoTo Line4002
                     End If
 
                     If tmpstring = Nothing Then

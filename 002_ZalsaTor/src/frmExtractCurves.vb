@@ -148,6 +148,8 @@ Friend Class frmExtractCurves
         System.Threading.Thread.CurrentThread.CurrentCulture = cultureInfo
         lstPossibleCrvs.Items.Clear()
         lstChosenCrvs.Items.Clear()
+        mItemsInPossibleList = 0
+        mItemsInChosenList = 0
 
         Me.Cursor = Cursors.WaitCursor
         tenLine = Nothing
@@ -322,6 +324,7 @@ Friend Class frmExtractCurves
                 MessageBox.Show("Failed to stop at end of ~C")
                 FileClose(ffile)
             Catch ex As Exception
+                FileClose(ffile)
                 MessageBox.Show("Error ..." & Err.Description)
                 Me.Cursor = Cursors.Default
                 Exit Sub
@@ -448,7 +451,7 @@ L2:
 
                                                 ' Only the first space-separated word of the ~A line
                                                 ' is kept, for example "~A" from "~A  DEPT GR".
-                                                vals = Split(tempString, " ")
+                                                vals = Split(System.Text.RegularExpressions.Regex.Replace(tempString, "\s+", " ").Trim(), " ")
 
                                                 wholeLine = vals(0)
                                                 BradeRo.SupportObj.LasFunctions.SaveLineC(tempNewFile, tenCount, tenLine, wholeLine)
@@ -458,7 +461,7 @@ L2:
                                                     wholeLine = LineInput(ffile)
                                                     tempString = BradeRo.SupportObj.LasFunctions.TrimLine(wholeLine)
 
-                                                    vals = Split(tempString, " ")
+                                                    vals = Split(System.Text.RegularExpressions.Regex.Replace(tempString, "\s+", " ").Trim(), " ")
 
                                                     ' Each row is the first column padded to 16
                                                     ' characters, plus " " and 16 more for each chosen
@@ -520,6 +523,7 @@ L2:
             End Select
 
         End While
+        FileClose(ffile)
 
         ' This is reached only when no ~A line follows ~C.
         BradeRo.SupportObj.LasFunctions.SaveLine2C(tempNewFile, tenCount, tenLine)

@@ -80,6 +80,7 @@ A:
         message = Nothing
         wellListCount = nWellList.GetWellList.Count
         uxFileName.Text = Nothing
+        Timerfrm.Show()
 
 Loop1:
         ' DoEvents lets the timer form handle its cancel request between steps.
@@ -190,17 +191,19 @@ B:
             uxStop.Refresh()
         End If
 
-        ' An empty box falls back to this file's own depth. Because that value is written into the
-        ' box, later files in all-files mode reuse it.
-        If uxStart.Text.Trim = Nothing Then uxStart.Text = headinfo1.DepthStart.ToString
-        If uxStop.Text.Trim = Nothing Then uxStop.Text = headinfo1.DepthStop.ToString
+        ' An empty box falls back to this file's own depth. The box itself stays empty, so each
+        ' later file in all-files mode uses its own depth.
+        Dim startDepth As String = uxStart.Text
+        Dim stopDepth As String = uxStop.Text
+        If startDepth.Trim = Nothing Then startDepth = headinfo1.DepthStart.ToString
+        If stopDepth.Trim = Nothing Then stopDepth = headinfo1.DepthStop.ToString
 
 
         If uxDoAll.Checked = True Then
-            tempNewFile = RoutineObj.Std1.ExtractLasInterval1(tempfile, uxStart.Text, uxStop.Text, headinfo1)
+            tempNewFile = RoutineObj.Std1.ExtractLasInterval1(tempfile, startDepth, stopDepth, headinfo1)
             nextButton = 2
         Else
-            tempNewFile = RoutineObj.Std1.ExtractLasInterval1(tempfile, uxStart.Text, uxStop.Text, headinfo1)
+            tempNewFile = RoutineObj.Std1.ExtractLasInterval1(tempfile, startDepth, stopDepth, headinfo1)
             If uxDoOne.Checked = True Then uxWarning.Visible = True
         End If
 
@@ -210,7 +213,7 @@ B:
         If tempNewFile Like "*skip*" OrElse tempNewFile Like "no common*" Then
             LasFunctions.PutInLogFile(tempNewFile)
             LasFunctions.SaveFaultyFile(tempfile)
-            tempNewFile = nWellList.GetWellList(II) & "_file_skipped"
+            tempNewFile = tempfile & "_file_skipped"
             nWellList.ReplaceWell(II, tempNewFile)
         Else
         End If
@@ -240,7 +243,7 @@ Term:
         Timerfrm.Close()
         uxWarning.Visible = False
         uxFileName.Text = "Done.... See 'View/Log Events' for details"
-        uxFileStartStop = Nothing
+        uxFileStartStop.Text = Nothing
         message = vbNewLine & "************************************** Finished LAS Processes " & "**************"
         LasFunctions.PutInLogFile(message)
 

@@ -235,6 +235,7 @@ GetNextItem2:
         End If
 
 SortingLasFilesByTypej1:
+        On Error GoTo cancelProcess
         Me.Cursor = Cursors.Default
         Beep()
 

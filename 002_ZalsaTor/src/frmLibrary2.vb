@@ -53,13 +53,14 @@ Partial Public Class frmLibrary2
                 .InitialDirectory = "C:/BradeRo/"
                 .Title = "Create and save a Microsoft Access database"
                 .Filter = "MS Access|*.mdb"
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
             End With
             Try
                 ' A new Access library is a copy of the template database. If the copy fails, the
                 ' form returns to the select tab instead of moving on.
                 FileCopy("C:/BradeRo/Help/Archive1.mdb", SaveFileDialog1.FileName)
             Catch ex As Exception
+                MessageBox.Show("Unable to create database ..." + SaveFileDialog1.FileName + vbCrLf + ex.Message)
                 TabControl1.SelectTab(1)
                 Exit Sub
             End Try
@@ -71,7 +72,7 @@ Partial Public Class frmLibrary2
                     .InitialDirectory = "C:/BradeRo/"
                     .Title = "Create and save a Microsoft Access database"
                     .Filter = "MS Access|*.mdb"
-                    .ShowDialog()
+                    If .ShowDialog() <> DialogResult.OK Then Exit Sub
                 End With
                 MessageBox.Show("note to self .. ask for 2-3 chars archive name")
                 FileCopy("C:/BradeRo/Help/Archive1.mdb", SaveFileDialog1.FileName)
@@ -302,10 +303,6 @@ ST1:            '----------------progress bar
                         End If
                     Catch ex As Exception
                         LasFunctions.PutInLogFile("..Error " + Err.Description)
-                        WellList.ReplaceWell(j, sFileName + "file_skipped")
-                        AddToFaultyFileList(sFileName, headinfo1.w_original_file_name)
-                        sUwi = Nothing
-                        GoTo ProcessNextFile
                     End Try
                 Next
                 tempFile = WellList.GetWellList(j)
@@ -600,6 +597,7 @@ ST1:            '----------------progress bar
                         BufArchive(UbufArchive).tempFile = sFileName
                         BufArchive(UbufArchive).II = j
                         BufArchive(UbufArchive).f_name = Nothing
+                        ReDim Preserve BufArchive(UbufArchive + 2)
                     End If
 ' Reached from the batch-full branch above and, once, from the end of the list to flush whatever
 ' remains in the buffer.
@@ -617,6 +615,8 @@ ScanLibraryFiles: ' if scan Library files is set to Faulty
                             LasFunctions.PutInLogFile("Error 4012..archiving to db .. " + Err.Description)
                             AddToFaultyFileList(sFileName, headinfo1.w_original_file_name)
                             sUwi = Nothing
+                            ReDim BufArchive(1)
+                            UbufArchive = 0
                             GoTo ProcessNextFile
                         Else
                             UbufArchive = 0
@@ -653,6 +653,8 @@ ScanLibraryFiles: ' if scan Library files is set to Faulty
                                     LasFunctions.PutInLogFile("Error archiving to db") '15-Nov-16
                                     AddToFaultyFileList(sFileName, headinfo1.w_original_file_name)
                                     sUwi = Nothing
+                                    ReDim BufArchive(1)
+                                    UbufArchive = 0
                                     GoTo ProcessNextFile
                                 Else
                                     UbufArchive = 0
@@ -675,6 +677,8 @@ ScanLibraryFiles: ' if scan Library files is set to Faulty
                                 BufArchive = Nothing
 
                             Catch ex As Exception
+                                ReDim BufArchive(1)
+                                UbufArchive = 0
                                 WellList.ReplaceWell(j, sFileName + "file_skipped")
                                 LasFunctions.PutInLogFile("Error archiving to db") '15-Nov-16
                                 AddToFaultyFileList(sFileName, headinfo1.w_original_file_name)

@@ -183,12 +183,12 @@ Public Class frmMiberixFilters
         Dim OutDataList As New BradeRo.RoutineObj.DataList
 
         ReDim valueMatrix(100, 100)
-        ' An invalid step text returns Nothing rather than a skip string.
+        ' An invalid step text returns a skip string.
         If setStepChkd And IsNumeric(depthStep) Then
         Else
             If setStepChkd Then
                 message = message & "...Error: Invalid depth step input in 'Depth and step related items - set depth step'"
-                Return Nothing
+                Return "file skipped"
             End If
         End If
         skip_file_flag = False
@@ -426,7 +426,7 @@ nextSection:
                                         While (Not EOF(myFile2))
 15:                                         psummary = LineInput(myFile2)
                                             line = TrimLine(psummary)
-                                            If line = Nothing Then GoTo 15
+                                            If line = Nothing Then Continue While
                                             ' Column 0 is depth and columns 1 to NumCurves are the
                                             ' curves. Values must be separated by single spaces,
                                             ' since an empty token fails CDbl.
@@ -708,6 +708,7 @@ skipBuildStep:
                                                 ' depths the same case skips the whole file.
                                                 If myStep > 0 Then
                                                     If System.Math.Round(OutDataList.DepthAt(count3), 4) <= System.Math.Round(OutDataList.DepthAt(count3 - 1), 4) Then
+                                                        SaveLine2C(myFile, CumulativefileChangelog, CumulativefileChanges)
                                                         GoTo skipEndBuildStep
                                                     End If
 

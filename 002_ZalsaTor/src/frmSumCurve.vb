@@ -157,7 +157,7 @@ WhileTry:
                         'on getting the index of the log array then
                         'take a look to see if it is what u really want, make sure the value is not null
 
-                        If A1(indx) = nullValue Then
+                        If A1(indx) = nullValue OrElse Val(Replace(A1(indx), ",", "")) = Val(nullValue) Then
                             replaceUnknowns = nullValue  '-999.25
                             Exit Function
                         Else
@@ -186,7 +186,7 @@ WhileTry:
                     If eqAl = paraMnem(indx_p).ToLower Then
                         'on getting the index of the log array then
                         'take a look to see if it is what u really want, make sure the value is not null
-                        If paraVal(indx_p) = Val(nullValue) OrElse paraVal(indx_p) = 0.0 Then
+                        If paraVal(indx_p) = Val(nullValue) Then
                             replaceUnknowns = nullValue  '-999.25
                             Exit Function
                         Else

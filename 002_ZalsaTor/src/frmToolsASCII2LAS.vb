@@ -115,6 +115,7 @@ Friend Class frmToolsASCII2LAS
         Dim mm As Integer
 
         Cursor = Cursors.WaitCursor
+        On Error GoTo err_handler
         ' A non-zero index means an earlier run paused for a new header choice. Setup is skipped
         ' and the paused file is redone from b1.
         If II > 0 Then
@@ -152,6 +153,7 @@ Friend Class frmToolsASCII2LAS
             If uxCurveUnits.Text = uxStartStopStep.Text Or uxCurveUnits.Text = uxCurveMnem.Text Then
                 newFile = "error: inputs refer to a common line"
                 Beep()
+                MessageBox.Show(newFile)
                 Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -159,12 +161,15 @@ Friend Class frmToolsASCII2LAS
             If uxStartStopStep.Text = uxCurveMnem.Text Then
                 newFile = "error: inputs refer to a common line"
                 Beep()
+                MessageBox.Show(newFile)
                 Cursor = Cursors.Default
                 Exit Sub
             End If
 
             If uxCurveUnits.Text = "0" Or uxStartStopStep.Text = "0" Then
                 newFile = "error: On the form, please identify the order of first three lines."
+                Cursor = Cursors.Default
+                MessageBox.Show(newFile)
                 Exit Sub
             End If
 
@@ -184,7 +189,8 @@ Friend Class frmToolsASCII2LAS
                 logFile = " Error: Problem getting header info from LAS file..." & vbCrLf
                 LasFunctions.PutInLogFile((logFile))
                 MessageBox.Show(" Error: Problem getting header info from LAS file...")
-                GoTo skip2
+                Cursor = Cursors.Default
+                Exit Sub
             End If
         Else
             If uxRadApplytoThis.Checked Then
@@ -254,7 +260,7 @@ b1:
             If HeadInfo2.c_SkipFileFlag Then
                 logFile = " Error: Problem getting header info from file...file skipped" & vbCrLf
                 LasFunctions.PutInLogFile((logFile))
-                nWellList.ReplaceWell(II, logFile)
+                nWellList.ReplaceWell(II, nWellList.GetWellList(II) & "_file_skipped")
 
                 LasFunctions.SaveFaultyFile(tempFile)
                 GoTo skip2
@@ -900,18 +906,16 @@ err_handler1:
 
         ar1 = ar(0).PadRight(15)
         For jj = 1 To UBound(ar)
-            ' Only tokens containing "E" are rewritten. They are rounded to 10 decimals in "N10"
-            ' format, which adds the current culture's group separators, e.g. 1.5E+04 gives
-            ' "15,000.0000000000".
+            ' Only tokens containing "E" are rewritten. They are rounded to 10 decimals in "F10"
+            ' format with no group separators, e.g. 1.5E+04 gives "15000.0000000000".
             If ar(jj) Like "*E*" Then
 
 
                 If Double.TryParse(ar(jj), ans) Then
-                    ar(jj) = Math.Round(Double.Parse(ar(jj), Globalization.NumberStyles.Float), 10).ToString("N10")
+                    ar(jj) = Math.Round(Double.Parse(ar(jj), Globalization.NumberStyles.Float), 10).ToString("F10", Globalization.CultureInfo.InvariantCulture)
                 Else
-                    ' An unparseable E-token becomes the literal -999.25, not the null value
-                    ' entered on the form.
-                    ar(jj) = "-999.25"
+                    ' An unparseable E-token becomes the null value entered on the form.
+                    ar(jj) = nullValue
                 End If
             End If
             ar1 = ar1 & " " & ar(jj).PadRight(18)

@@ -180,7 +180,7 @@ Public Class frmToolsMsExcel2LAS1
             work = Split(txt1, "(")
             If UBound(work) > 0 Then
                 dataGridText = " " & work(0) & " "
-                If ((dataGridText.ToUpper Like ("*DEPT*")) Or (dataGridText.ToUpper Like ("*INDEX*"))) Then
+                If ((dataGridText.ToUpper Like ("*DEPT*")) Or (dataGridText.ToUpper Like ("*TIME*")) Or (dataGridText.ToUpper Like ("*INDEX*"))) Then
                 Else
                     MessageBox.Show("The cell you selected does not have the curve name 'DEPT', 'DEPTH' or 'INDEX'. Please select the depth/index cell that represents the desired starting point.")
                     Exit Sub
@@ -188,7 +188,7 @@ Public Class frmToolsMsExcel2LAS1
                 DepthUnits1 = Replace(work(1), ")", "")
             Else
                 dataGridText = " " & work(0) & " "
-                If ((dataGridText.ToUpper Like ("*DEPT*")) Or (dataGridText.ToUpper Like ("*INDEX*"))) Then
+                If ((dataGridText.ToUpper Like ("*DEPT*")) Or (dataGridText.ToUpper Like ("*TIME*")) Or (dataGridText.ToUpper Like ("*INDEX*"))) Then
                 Else
                     MessageBox.Show("The cell you selected does not have the curve name 'DEPT', 'DEPTH' or 'INDEX'. Please select the depth/index cell that represents the desired starting point.")
                     Exit Sub
@@ -257,7 +257,6 @@ Public Class frmToolsMsExcel2LAS1
 
                         If IsDBNull(DataGridView1.Item(jj, tempRow).Value) Then
                             jj = 21
-                            NumberOfCurves -= 1
                         Else
                             NumberOfCurves += 1
                         End If
@@ -293,6 +292,8 @@ Public Class frmToolsMsExcel2LAS1
                 If counter > 1 Then
                     errMess = "Problem with 'Null value'. The entered value can contain only one dot or comma."
                     MessageBox.Show(errMess, "ERROR", MessageBoxButtons.OK)
+                    NumberOfCurves = 0
+                    Cursor = Cursors.Default
                     Exit Sub
                 End If
 
@@ -427,13 +428,14 @@ Public Class frmToolsMsExcel2LAS1
                     End If
                 End If
 
-                ' Slots 19-21 are written here for both header sources, so the country line is
-                ' always "na".
-                WholeLineA(19) = "CTRY. ".PadRight(15) + " na "
-                WholeLineA(19) = WholeLineA(19).PadRight(60) + ":Country"
+                ' Slot 19 is written here only for the blank header, so its country line is
+                ' "na". Slots 20-21 are written for both header sources.
+                If uxRadUseBlankHeader.Checked Then
+                    WholeLineA(19) = "CTRY. ".PadRight(15) + " na "
+                    WholeLineA(19) = WholeLineA(19).PadRight(60) + ":Country"
+                End If
 
-                WholeLineA(20) = "SRVC. ".PadRight(15) + " na "
-                WholeLineA(20) = WholeLineA(20).PadRight(60) + ":Service Company"
+                WholeLineA(20) = "#  "
 
                 WholeLineA(21) = "DATE. ".PadRight(15) + " na "
                 WholeLineA(21) = WholeLineA(21).PadRight(60) + ":Date"
@@ -520,7 +522,7 @@ Public Class frmToolsMsExcel2LAS1
                 ' delete temp output files
                 Try
                     ' A missing file is ignored.
-                    Kill("C:\BradeRo\Output\yyyywell.las")
+                    Kill("C:\BradeRo\Temp\" & UWIPresent & ".las")
 
                 Catch ex As Exception
                 End Try
@@ -534,8 +536,8 @@ Public Class frmToolsMsExcel2LAS1
                 opNum += 1
 
 
-                ' The file is opened in Append mode, so a file already at this path is added to,
-                ' not replaced.
+                ' The file is opened in Append mode; an earlier file at this path was deleted
+                ' above.
                 tempNewFile = "C:\BradeRo\Temp\" & UWIPresent & ".las"
 
                 wholeLine = WholeLineA(1)
@@ -694,6 +696,7 @@ skp1:
                 MessageBox.Show("Cannot read file from disk. Original error: " & Ex.Message)
             Finally
                 If (myStream IsNot Nothing) Then
+                    myStream.Close()
                 End If
             End Try
         End If

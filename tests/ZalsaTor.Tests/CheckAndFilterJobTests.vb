@@ -12,7 +12,7 @@ Public Class CheckAndFilterJobTests
 
     <Fact>
     Public Sub CertifyLogsTheErrorsAndRemovesTheFilesThatHaveThem()
-        Dim names As String() = SelectNew(L20, L20W, L30, L20.Replace(vbCrLf, vbLf), NotLas)
+        Dim names As String() = SelectNew(L20, L20W, L30, L20.Replace(vbCrLf, vbLf), NotLas, L20.Replace("WRAP.", "VERS. 2.0 :" & vbCrLf & "WRAP."))
         Messages.Clear()
         Ui(Sub()
                Main.CertifyToolStripMenuItem.PerformClick()
@@ -24,6 +24,7 @@ Public Class CheckAndFilterJobTests
         Assert.Contains("COMP line not found", log)
         Assert.Contains("Unix/Linux line endings", log)
         Assert.Contains("Not an LAS file", log)
+        Assert.Contains("more than one VERS line", log)
         Assert.Equal({names(0), names(1)}, Wells())
         Assert.Equal(NotLas, File.ReadAllText(Faulty("f4.las")))
         Assert.Contains(Messages, Function(m) m.StartsWith("Done...Errors were encountered"))

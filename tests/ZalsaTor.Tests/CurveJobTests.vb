@@ -19,7 +19,7 @@ DEPT GR RHOB
 M GAPI K/M3
 1000 50 2500
 1000.5 55 2510
-1001 60 2520
+1001 6.0E+03 2520
 ")
         Dim donor As String = SelectNew(L20)(0)
         For Each useDonor As Boolean In {False, True}
@@ -41,6 +41,7 @@ M GAPI K/M3
             Assert.Equal(If(useDonor, "ACME OIL", "na"), h.w_company_name)
             Assert.Equal(If(useDonor, "100010200304W500", "f0"), h.w_uwi)
             Assert.Matches("1000\.5\s+55\s+2510", Result())
+            Assert.Matches("1001\s+6000\s+2520", Result())
         Next
     End Sub
 
@@ -133,11 +134,21 @@ M GAPI K/M3
                f.uxContinue.PerformClick()
            End Sub)
         Assert.Equal({1000.0, 1001.0}, {Head().DepthStart, Head().DepthStop})
+        ' With both boxes empty, each file keeps its own depths.
+        SelectNew(L12, L20)
+        Ui(Sub()
+               Main.ExtractADepthIntervalFromLASFileToolStripMenuItem.PerformClick()
+               Dim f As ZalsaTor.frmExtractLasInterval = Last(Of ZalsaTor.frmExtractLasInterval)()
+               f.uxDoAll.Checked = True
+               f.uxContinue.PerformClick()
+           End Sub)
+        Assert.Equal({1000.5, 1002.0}, Wells().Select(Function(w) GetHeadInfo2(w).DepthStop))
     End Sub
 
     <Fact>
     Public Sub DownsampleToANewStep()
-        SelectNew(L20)
+        ' A blank line ends the data section.
+        SelectNew(L20 & vbCrLf)
         Ui(Sub()
                Main.ResampleLAS30FilesToolStripMenuItem.PerformClick()
                Dim f As ZalsaTor.frmMiberixFilters = Last(Of ZalsaTor.frmMiberixFilters)()
@@ -162,7 +173,8 @@ M GAPI K/M3
         Assert.Equal("INDEX.NA,TIME.S,DEPT.M,GR.GAPI", Head().Curves)
         Assert.Matches("\r\n2\s+2\s+1001.7\s+60", Result())
         Ui(Sub() Last(Of ZalsaTor.frmChangeIndexCurve)().UxClose.PerformClick())
-        SelectNew(LTime)
+        ' A blank line ends the data section.
+        SelectNew(LTime & vbCrLf)
         Ui(Sub()
                Main.IndexCurveToolStripMenuItem.PerformClick()
                Dim f As ZalsaTor.frmChangeIndexCurve = Last(Of ZalsaTor.frmChangeIndexCurve)()

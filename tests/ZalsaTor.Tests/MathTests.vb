@@ -42,12 +42,13 @@ Public Class MathTests
 
     <Fact>
     Public Sub MathWritesTheNullWhereTheResultIsNotAFiniteNumber()
-        SelectNew(L20)
+        ' A parameter of 0 is a number, not the null.
+        SelectNew(L20.Replace("0.5 : Mud filtrate", "0 : Mud filtrate"))
         Ui(Sub()
                Main.LogAnalysisToolStripMenuItem.PerformClick()
                Dim form As ZalsaTor.frmMath_1 = Last(Of ZalsaTor.frmMath_1)()
                form.uxNewCurve.Text = "LGR"
-               form.uxEquation.Text = "Log10('GR' - 60)"
+               form.uxEquation.Text = "Log10('GR' - 60) + 'RMF'"
                form.uxContinue.PerformClick()
            End Sub)
         Assert.Equal({"-999.25", "-999.25", "-999.25", "0.69897", "1.00000"}, Values("LGR"))

@@ -1,7 +1,7 @@
 Imports BradeRo.SupportObj
 
 ''' <summary>
-''' The jobs of issue 4 from their menu items: Certify, Filter, Null value, Collect mnemonics,
+''' The jobs from their menu items: Certify, Filter, Null value, Collect mnemonics,
 ''' the active list and the faulty files.
 ''' </summary>
 Public Class CheckAndFilterJobTests
@@ -66,7 +66,7 @@ Public Class CheckAndFilterJobTests
         Assert.DoesNotContain("-999.25", text)
         ' The input file is closed again, so a later job can open it.
         File.Open(names(0), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
-        ' J2: the result is saved under the name of its input.
+        ' The result is saved under the name of its input.
         Dim dest As String = Directory.CreateDirectory(Path.Combine(App.Folder, "savedNull")).FullName
         Ui(Sub()
                Main.selectedpath2 = dest

@@ -2,7 +2,7 @@ Imports BradeRo.SupportObj
 Imports BradeRo.SupportObj.HeadInfo
 
 ''' <summary>
-''' The jobs of issue 5 from their menu items: text to LAS, curves, intervals, steps, index,
+''' The jobs from their menu items: text to LAS, curves, intervals, steps, index,
 ''' renaming and Rm/Rmf.
 ''' </summary>
 Public Class CurveJobTests

@@ -1,6 +1,6 @@
 Imports System.IO.Compression
 
-''' <summary>Issue 6: the file tools of frmChangeExtension, each as MDIForm1 opens it.</summary>
+''' <summary>The file tools of frmChangeExtension, each as MDIForm1 opens it.</summary>
 Public Class FileToolTests
 
     Private Shared Function Tool() As ZalsaTor.frmChangeExtension

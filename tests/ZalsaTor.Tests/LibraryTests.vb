@@ -2,7 +2,7 @@ Imports BradeRo.SupportObj
 Imports ZalsaTor
 
 ''' <summary>
-''' Issue 10: the well data library and the Excel converters, each from its menu item up to its
+''' The well data library and the Excel converters, each from its menu item up to its
 ''' database call. No Access, Excel provider or SQL Server runs here, and Mono has no OleDb.
 ''' </summary>
 Public Class LibraryTests

@@ -1,4 +1,4 @@
-''' <summary>Issue 9: Math for LAS files and Sum curves, each as its menu item opens it.</summary>
+''' <summary>Math for LAS files and Sum curves, each as its menu item opens it.</summary>
 Public Class MathTests
 
     ''' <summary>A curve's values on the data lines of the one file of the active list.</summary>

@@ -1,6 +1,6 @@
 Imports BradeRo.SupportObj
 
-''' <summary>Issue 8: Merge LAS 2.0 files (J26) and Pason csv time based files to LAS (J18).</summary>
+''' <summary>Merge LAS 2.0 files and Pason csv time based files to LAS.</summary>
 Public Class MergeAndCsvTests
 
     Private Const Csv As String = "DateTime,DEPTH,WOB Avg" & vbCrLf & "yyyy-mm-dd hh:mm:ss,m,klb" & vbCrLf &

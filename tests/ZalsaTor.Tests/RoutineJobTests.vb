@@ -1,6 +1,6 @@
 Imports BradeRo.SupportObj
 
-''' <summary>Issue 8's routine LAS processes and issue 7's modify LAS heading, from their menu items.</summary>
+''' <summary>The routine LAS processes and modify LAS heading, from their menu items.</summary>
 Public Class RoutineJobTests
 
     <Fact>

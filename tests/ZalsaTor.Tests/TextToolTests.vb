@@ -1,4 +1,4 @@
-''' <summary>Issue 7: the LAS text viewer, the file splitter, the big file, header data to csv, modify heading.</summary>
+''' <summary>The LAS text viewer, the file splitter, the big file, header data to csv, modify heading.</summary>
 Public Class TextToolTests
 
     Private Shared Function Viewer() As ZalsaTor.frmLasViewer

@@ -26,15 +26,15 @@ Public Class frmExtractLasInterval
     Private tempNewFile As String
 
     Private Sub frmExtractLasInterval_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ooo As String
-        ooo = "This process extracts an interval from an LAS file." & vbNewLine _
+        Dim instructions As String
+        instructions = "This process extracts an interval from an LAS file." & vbNewLine _
         & "The same interval can be extracted from all the LAS files in the " & vbNewLine _
         & "active file list or each LAS file can be handled individually." & vbNewLine _
         & "If no value is entered for the start or stop depth, the original start/stop value will be used." & vbNewLine _
         & "All input files outside the bounds of the desired interval will be removed from the active file list " & vbNewLine _
         & " and a copy placed in the Faulty File list."
 
-        Label1.Text = ooo
+        Label1.Text = instructions
         uxContinue.Select()
         ' This shows the first file straight away, so the user's first click already applies
         ' depths.
@@ -277,8 +277,8 @@ out1:
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim ssss As String = "https://www.youtube.com/watch?v=Fo8FzFyU1zk"
-        Start(ssss)
+        Dim videoUrl As String = "https://www.youtube.com/watch?v=Fo8FzFyU1zk"
+        Start(videoUrl)
     End Sub
 
 End Class

@@ -3,14 +3,14 @@
 # plain file and folder names there, so the Help files are copied in under the names it opens.
 set -e
 cd "$(dirname "$0")"
-dotnet build 002_ZalsaTor/src/ZalsaTor.vbproj -v q -nologo
+dotnet build ZalsaTor/src/ZalsaTor.vbproj -v q -nologo
 mkdir -p run
 cd run
-for f in ../002_ZalsaTor/Help/*; do
+for f in ../ZalsaTor/Help/*; do
     [ -f "$f" ] && cp "$f" "C:\\BradeRo\\Help\\$(basename "$f")"
 done
-for d in ../002_ZalsaTor/Help/*/; do
+for d in ../ZalsaTor/Help/*/; do
     [ -d "$d" ] && for f in "$d"*; do cp "$f" "C:\\BradeRo\\Help\\$(basename "$d")\\$(basename "$f")"; done
 done
 mkdir -p 'C:\BradeRo\Temp\' 'C:\BradeRo\FaultyFiles\'
-exec mono ../002_ZalsaTor/src/bin/Debug/net48/ZalsaTor.exe "$@"
+exec mono ../ZalsaTor/src/bin/Debug/net48/ZalsaTor.exe "$@"

@@ -26,7 +26,7 @@ Public Module App
     Public ReadOnly Property RepoRoot As String
         Get
             Dim d As String = AppDomain.CurrentDomain.BaseDirectory
-            Do Until Directory.Exists(Path.Combine(d, "002_ZalsaTor"))
+            Do Until Directory.Exists(Path.Combine(d, "ZalsaTor"))
                 d = Path.GetDirectoryName(d)
             Loop
             Return d
@@ -41,7 +41,7 @@ Public Module App
     Private Sub Prepare()
         If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
         Directory.CreateDirectory(Folder)
-        Dim help As String = Path.Combine(RepoRoot, "002_ZalsaTor", "Help")
+        Dim help As String = Path.Combine(RepoRoot, "ZalsaTor", "Help")
         For Each f As String In Directory.GetFiles(help, "*", SearchOption.AllDirectories)
             Dim rel As String = f.Substring(help.Length + 1).Replace("/", "\")
             File.Copy(f, P("C:\BradeRo\Help\" & rel))

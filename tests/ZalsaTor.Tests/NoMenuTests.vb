@@ -56,7 +56,7 @@ Public Class NoMenuTests
     Public Sub RegistrationServiceAnswersItsWsdlAndARegisterInstallationCall()
         Dim web As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "web")
         Directory.CreateDirectory(Path.Combine(web, "bin"))
-        For Each f As String In Directory.GetFiles(Path.Combine(RepoRoot, "002_ZalsaTor", "web"))
+        For Each f As String In Directory.GetFiles(Path.Combine(RepoRoot, "ZalsaTor", "web"))
             File.Copy(f, Path.Combine(web, Path.GetFileName(f)), True)
         Next
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ZalsaTor.exe"), Path.Combine(web, "bin", "ZalsaTor.dll"), True)

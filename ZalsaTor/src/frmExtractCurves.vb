@@ -451,7 +451,7 @@ L2:
 
                                                 ' Only the first space-separated word of the ~A line
                                                 ' is kept, for example "~A" from "~A  DEPT GR".
-                                                vals = Split(System.Text.RegularExpressions.Regex.Replace(tempString, "\s+", " ").Trim(), " ")
+                                                vals = Split(BradeRo.SupportObj.LasFunctions.SuperTrim(BradeRo.SupportObj.LasFunctions.TabToSpace(tempString)), " ")
 
                                                 wholeLine = vals(0)
                                                 BradeRo.SupportObj.LasFunctions.SaveLineC(tempNewFile, tenCount, tenLine, wholeLine)
@@ -461,7 +461,7 @@ L2:
                                                     wholeLine = LineInput(ffile)
                                                     tempString = BradeRo.SupportObj.LasFunctions.TrimLine(wholeLine)
 
-                                                    vals = Split(System.Text.RegularExpressions.Regex.Replace(tempString, "\s+", " ").Trim(), " ")
+                                                    vals = Split(BradeRo.SupportObj.LasFunctions.SuperTrim(BradeRo.SupportObj.LasFunctions.TabToSpace(tempString)), " ")
 
                                                     ' Each row is the first column padded to 16
                                                     ' characters, plus " " and 16 more for each chosen

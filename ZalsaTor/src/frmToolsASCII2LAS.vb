@@ -115,6 +115,8 @@ Friend Class frmToolsASCII2LAS
         Dim mm As Integer
 
         Cursor = Cursors.WaitCursor
+        ' Errors from here until err_handler1 is set go to err_handler, which skips the file
+        ' and moves to the next.
         On Error GoTo err_handler
         ' A non-zero index means an earlier run paused for a new header choice. Setup is skipped
         ' and the paused file is redone from b1.
@@ -142,9 +144,6 @@ Friend Class frmToolsASCII2LAS
                 Exit Sub
             End If
 
-            ' Errors from here until err_handler1 is set go to err_handler, which skips the file
-            ' and moves to the next.
-            On Error GoTo err_handler
             Cursor = Cursors.WaitCursor
 
             awayFromLog = False

@@ -650,10 +650,10 @@ Public Class frmSpliceLogPlot
         Dim Lt As Integer
         Dim PixVal As Double
         Dim f As Double
-        ' On a log scale the value and both scale ends are compared as log10; a value of 0 is
-        ' replaced by curve 0's null value first.
+        ' On a log scale the value and both scale ends are compared as log10; a value of 0 or
+        ' less, which has no log, is replaced by the low end of the scale first.
         If log = True Then
-            If xValue = 0 Then xValue = CurveSetUp(0).Null
+            If xValue <= 0 Then xValue = Math.Min(CrvValLft, CrvValRt)
             xValue = Math.Log10(xValue)
             CrvValLft = Math.Log10(CrvValLft)
             CrvValRt = Math.Log10(CrvValRt)
@@ -804,14 +804,14 @@ lp:
                         If Mid(line1, 1, 1) = "~" Then GoTo lp
                         If Mid(line1, 1, 1) = "#" Then Continue Do
                     Loop
-                ' Every line after ~A is added, including the stop line itself.
+                ' Every line after ~A but a blank one is added, including the stop line itself.
                 Case Mid(line1, 1, 2) = "~A"
                     Do
                         Try
                             textLine = LineInput(chan2)
                             line1 = TrimLine(textLine)
                             s = Split(line1)
-                            nDataList.AddLine(line1)
+                            If line1 <> Nothing Then nDataList.AddLine(line1)
                             ' The stop test is a text match with uxStop, so the depth must be
                             ' formatted exactly as in the file; without a match, reading goes on
                             ' to the end of the file.
@@ -837,7 +837,8 @@ lp:
     ''' and its top depth. A right click starts again.
     ''' </summary>
     Private Sub UxPicBox1_MouseUp(sender As Object, e As MouseEventArgs) Handles UxPicBox1.MouseUp
-        Dim g As Graphics = UxPicBox1.CreateGraphics
+        ' The field, as X2Pix draws a wrap crossing through it; Paint's own is disposed by now.
+        g = UxPicBox1.CreateGraphics
         Dim s() As String
         Dim i, k As Integer
         Dim Pix As Integer
@@ -856,6 +857,12 @@ lp:
                     If k Mod 2 = 0 Then
                     Else
                         k = k - 1
+                    End If
+                    ' A click above the first or below the last data line is near no curve.
+                    If k < 0 Or k >= nDataList.GetDataList.Count Then
+                        ClearSplice()
+                        g.Dispose()
+                        Exit Sub
                     End If
                     s = Split(nDataList.GetDataList(k))
                     For i = 0 To UBound(CurveSetUp)
@@ -892,6 +899,11 @@ lp:
                     If CountY2 Mod 2 = 0 Then
                     Else
                         CountY2 -= 1
+                    End If
+                    If CountY2 >= nDataList.GetDataList.Count Then
+                        Call ClearBottomSplice()
+                        g.Dispose()
+                        Exit Sub
                     End If
                     s = Split(nDataList.GetDataList(CountY2))
                     For i = 0 To UBound(CurveSetUp)

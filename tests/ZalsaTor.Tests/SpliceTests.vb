@@ -37,6 +37,29 @@ Public Class SpliceTests
                    Assert.DoesNotContain(Enumerable.Range(0, mid * (bmp.Height - 60)), Function(n) bmp.GetPixel(n Mod mid, 60 + n \ mid).ToArgb() = Drawing.Color.Red.ToArgb())
                End Using
                plot.Close()
+               ' A blank data line, a GR of 0 on a log scale and a RHOB that wraps every 20.
+               File.WriteAllText(las, L20.Replace("1001.0 60.0", vbCrLf & "1001.0 0"))
+               App.DialogPath = las
+               Main.Splicefrm.uxBrowse.PerformClick()
+               Dim table As Data.DataTable = Main.Splicefrm.DataGridView1.DataSource
+               table.Rows(0)("Log") = True : table.Rows(0)("Left") = "10" : table.Rows(0)("Right") = "100"
+               table.Rows(1)("WrapMode") = "1" : table.Rows(1)("Right") = "2520"
+               Main.Splicefrm.uxPlot.PerformClick()
+               plot = Last(Of ZalsaTor.frmSpliceLogPlot)()
+               data = GetType(ZalsaTor.frmSpliceLogPlot).GetField("nDataList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(plot)
+               Assert.Equal(5, data.GetDataList().Count)
+               plot.UxPicBox1.DrawToBitmap(New Drawing.Bitmap(plot.UxPicBox1.Width, plot.UxPicBox1.Height), New Drawing.Rectangle(0, 0, plot.UxPicBox1.Width, plot.UxPicBox1.Height))
+               ' Clicks above and below the data pick nothing; a click on RHOB at 1000 picks it as the upper part.
+               Dim click = Sub(x As Integer, y As Integer) GetType(ZalsaTor.frmSpliceLogPlot).GetMethod("UxPicBox1_MouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(plot, {plot.UxPicBox1, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+               Dim t2l As Integer = GetType(ZalsaTor.frmSpliceLogPlot).GetField("T2L", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(plot)
+               click(t2l, 0)
+               click(t2l, plot.UxPicBox1.Height - 1)
+               Assert.Equal("", plot.uxSpliceLabel.Text)
+               click(t2l, GetType(ZalsaTor.frmSpliceLogPlot).GetMethod("Dep2Pix", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(plot, {1000.0}))
+               Assert.StartsWith("Upper part of:RHOB.K/M3", plot.uxSpliceLabel.Text)
+               click(t2l, plot.UxPicBox1.Height - 1)
+               Assert.DoesNotContain("Bottom part", plot.uxSpliceLabel.Text)
+               plot.Close()
                Main.Splicefrm.Close()
            End Sub)
     End Sub

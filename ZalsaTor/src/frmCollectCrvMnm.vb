@@ -455,7 +455,7 @@ nextFile:
             If Me.Text = "Change LAS file names to their UWI or API number" Then
                 GoTo byebye
             Else
-                GoTo Label12
+                GoTo byebye
             End If
         End If
 
@@ -1194,10 +1194,10 @@ readCurveLine:
                     Loop
 
                 Case "~A"
-                    ' numCurves counts the added curves, so a file needs at least two Rm, Rmf or
-                    ' temperature values to be rewritten. A ~A met before any ~C also arrives here
+                    ' numCurves counts the added curves, so a file needs at least one Rm, Rmf or
+                    ' temperature value to be rewritten. A ~A met before any ~C also arrives here
                     ' with 0 and is skipped.
-                    If numCurves < 2 Then
+                    If numCurves < 1 Then
                         FileClose(fileID)
                         PutInLogFile("WARNING ... no curves extracted..file skipped")
                         Return "WARNING ... no curves extracted..file skipped"

@@ -208,20 +208,28 @@ M GAPI K/M3
 
     <Fact>
     Public Sub CollectRmAndRmfToTheTextFileAndAsCurves()
-        SelectNew(L20)
+        Dim collected As String = P("C:\BradeRo\CollectedRmfData.txt")
+        Dim count = Function() If(File.Exists(collected), File.ReadAllLines(collected).Count(Function(l) l = "100010200304W500 RMF=0.5 RM=1.2"), 0)
+        Dim before As Integer = count()
+        ' The second file is not LAS: it is skipped and adds no line.
+        SelectNew(L20, NotLas)
         Ui(Sub()
                Main.CollectRmfDataFromLASFilesToolStripMenuItem.PerformClick()
                Last(Of ZalsaTor.frmCollectCrvMnm)().UxContinue.PerformClick()
            End Sub)
-        Assert.Contains("100010200304W500 RMF=0.5 RM=1.2", File.ReadAllLines(P("C:\BradeRo\CollectedRmfData.txt")))
-        Ui(Sub()
-               Main.CollectRmfDataFromLASFilesToolStripMenuItem.PerformClick()
-               Dim f As ZalsaTor.frmCollectCrvMnm = Last(Of ZalsaTor.frmCollectCrvMnm)()
-               f.Radio2.Checked = True
-               f.UxContinue.PerformClick()
-           End Sub)
-        Assert.Equal("DEPT.M,RMF.OHMM,RM.OHMM", Head().Curves)
-        Assert.Matches("1002.0\s+0.5\s+1.2", Result())
+        Assert.Equal(before + 1, count())
+        ' A file with the Rmf value alone gets that one curve.
+        For Each input As String In {L20, L20.Replace("RM  .OHMM  1.2 : Mud resistivity" & vbCrLf, "")}
+            SelectNew(input)
+            Ui(Sub()
+                   Main.CollectRmfDataFromLASFilesToolStripMenuItem.PerformClick()
+                   Dim f As ZalsaTor.frmCollectCrvMnm = Last(Of ZalsaTor.frmCollectCrvMnm)()
+                   f.Radio2.Checked = True
+                   f.UxContinue.PerformClick()
+               End Sub)
+            Assert.Equal(If(input = L20, "DEPT.M,RMF.OHMM,RM.OHMM", "DEPT.M,RMF.OHMM"), Head().Curves)
+            Assert.Matches(If(input = L20, "1002.0\s+0.5\s+1.2", "1002.0\s+0.5\s*\r\n"), Result())
+        Next
     End Sub
 
 End Class

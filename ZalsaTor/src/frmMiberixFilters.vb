@@ -416,8 +416,8 @@ nextSection:
                                         ' header. For 1000 to 2000 at a step of 0.5 that is 2000 *
                                         ' 14 = 28000 rows. More rows than this, or fewer tokens
                                         ' than NumCurves + 1, raises an error handled at
-                                        ' ErrorBranch.
-                                        filelength = 14 * Fix(Math.Abs((headinfo1.DepthStart - headinfo1.DepthStop) / headinfo1.DepthStep))
+                                        ' ErrorBranch. A header step of 0 counts at the new step.
+                                        filelength = 14 * Fix(Math.Abs((headinfo1.DepthStart - headinfo1.DepthStop) / If(headinfo1.DepthStep = 0, myStep, headinfo1.DepthStep)))
                                         iCurve = headinfo1.NumCurves
 
                                         ReDim valueMatrix(iCurve, filelength)
@@ -842,10 +842,10 @@ ErrorBranch:
     ''' Number of old samples averaged into one new sample. It is 0 when the new step is not coarser
     ''' than the old one, and then no filtering is done. With an old step of 0.1 and a new step of
     ''' 0.5, CInt(5.0) = 5. CInt rounds halves to even, so a ratio of 2.5 gives 2. The result is
-    ''' capped at 999.
+    ''' capped at 999. An old step of 0 (irregular sampling) gives 0 too.
     ''' </summary>
     Private Function FilterLengthStat(ByVal oldstep As Double, ByVal newstep As Double) As Integer
-        If Math.Abs(oldstep) < Math.Abs(newstep) Then
+        If oldstep <> 0 And Math.Abs(oldstep) < Math.Abs(newstep) Then
             FilterLengthStat = CInt(Math.Abs(newstep) / Math.Abs(oldstep))
             If FilterLengthStat > 999 Then
                 FilterLengthStat = 999

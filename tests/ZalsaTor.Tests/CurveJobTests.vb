@@ -159,6 +159,16 @@ M GAPI K/M3
         ' the new step covers.
         Assert.Equal({1001.0, 1002.0, 1.0}, {Head().DepthStart, Head().DepthStop, Head().DepthStep})
         Assert.Matches("\r\n1002\s+67.50*\s+2535.0*\s*\r\n$", Result())
+        ' A header step of 0 (irregular sampling) takes the values at the new depths.
+        SelectNew(L20.Replace("STEP.M   0.5", "STEP.M   0"))
+        Ui(Sub()
+               Main.ResampleLAS30FilesToolStripMenuItem.PerformClick()
+               Dim f As ZalsaTor.frmMiberixFilters = Last(Of ZalsaTor.frmMiberixFilters)()
+               f.txtDeptStep.Text = "1"
+               f.uxExecute.PerformClick()
+           End Sub)
+        Assert.Equal({1001.0, 1002.0, 1.0}, {Head().DepthStart, Head().DepthStop, Head().DepthStep})
+        Assert.Matches("\r\n1002\s+70.0*\s+2540.0*\s*\r\n$", Result())
     End Sub
 
     <Fact>

@@ -71,9 +71,9 @@ Friend Class frmToolsASCII2LAS
             Exit Sub
         End Try
 
-        ' The conversion runs off the UI thread so the Stop/Cancel button can still be clicked.
-        thread1 = New System.Threading.Thread(AddressOf cont1)
-        thread1.Start()
+        ' The conversion runs on the UI thread; its Application.DoEvents calls let the
+        ' Stop/Cancel button still be clicked.
+        cont1()
 
     End Sub
 

@@ -82,25 +82,13 @@ Public Module App
         t.Start()
     End Sub
 
-    ''' <summary>
-    ''' Keeps the program's thread from drawing, answering boxes, until done holds (20 s at most), while
-    ''' a job's own thread works: libgdiplus corrupts its font cache when two threads measure text at once.
-    ''' </summary>
-    Public Sub WaitOffThread(ByVal done As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(20)
-        Do Until done() OrElse Now > until
-            AnswerBoxes(Nothing, EventArgs.Empty)
-            Thread.Sleep(100)
-        Loop
-    End Sub
-
     Private Sub AnswerBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name = "MessageBoxForm" Then
                 If f.Visible AndAlso answered.Add(f) Then
                     Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     Messages.Add(CStr(text.GetValue(f)))
-                    ' Closed on the thread that shows it (Text to LAS shows its boxes from its own thread).
+                    ' Closed on the thread that shows it.
                     Dim result As DialogResult = Answer
                     f.BeginInvoke(New Action(Sub() f.DialogResult = result))
                 End If

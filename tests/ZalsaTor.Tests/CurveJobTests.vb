@@ -31,8 +31,8 @@ M GAPI K/M3
                    f.uxRadApplyToAll.Checked = useDonor
                    If useDonor Then f.uxHeaderSource.Text = donor
                    f.cmdContinue.PerformClick()
-                   ' The conversion runs on a thread of its own; showing lbl1 is its last step.
-                   WaitOffThread(Function() f.lbl1.Visible)
+                   ' The conversion runs on the program's thread; showing lbl1 is its last step.
+                   Assert.True(f.lbl1.Visible)
                End Sub)
             Assert.Equal({"Done"}, Messages)
             Assert.Equal("f0.las", LasFunctions.FileNameWExt(Wells().Single()))

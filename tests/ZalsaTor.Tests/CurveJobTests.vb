@@ -147,28 +147,20 @@ M GAPI K/M3
 
     <Fact>
     Public Sub DownsampleToANewStep()
-        ' A blank line ends the data section.
-        SelectNew(L20 & vbCrLf)
-        Ui(Sub()
-               Main.ResampleLAS30FilesToolStripMenuItem.PerformClick()
-               Dim f As ZalsaTor.frmMiberixFilters = Last(Of ZalsaTor.frmMiberixFilters)()
-               f.txtDeptStep.Text = "1"
-               f.uxExecute.PerformClick()
-           End Sub)
-        ' The first output depth is one step past the start; each value is the mean of the rows
-        ' the new step covers.
-        Assert.Equal({1001.0, 1002.0, 1.0}, {Head().DepthStart, Head().DepthStop, Head().DepthStep})
-        Assert.Matches("\r\n1002\s+67.50*\s+2535.0*\s*\r\n$", Result())
-        ' A header step of 0 (irregular sampling) takes the values at the new depths.
-        SelectNew(L20.Replace("STEP.M   0.5", "STEP.M   0"))
-        Ui(Sub()
-               Main.ResampleLAS30FilesToolStripMenuItem.PerformClick()
-               Dim f As ZalsaTor.frmMiberixFilters = Last(Of ZalsaTor.frmMiberixFilters)()
-               f.txtDeptStep.Text = "1"
-               f.uxExecute.PerformClick()
-           End Sub)
-        Assert.Equal({1001.0, 1002.0, 1.0}, {Head().DepthStart, Head().DepthStop, Head().DepthStep})
-        Assert.Matches("\r\n1002\s+70.0*\s+2540.0*\s*\r\n$", Result())
+        ' A blank line ends the data section. A header step of 0 (irregular sampling) is resampled too.
+        For Each input As String In {L20 & vbCrLf, L20.Replace("STEP.M   0.5", "STEP.M   0")}
+            SelectNew(input)
+            Ui(Sub()
+                   Main.ResampleLAS30FilesToolStripMenuItem.PerformClick()
+                   Dim f As ZalsaTor.frmMiberixFilters = Last(Of ZalsaTor.frmMiberixFilters)()
+                   f.txtDeptStep.Text = "1"
+                   f.uxExecute.PerformClick()
+               End Sub)
+            ' The first output depth is one step past the start; each value is the mean of the rows
+            ' the new step covers, or, with no header step, the value at the new depth.
+            Assert.Equal({1001.0, 1002.0, 1.0}, {Head().DepthStart, Head().DepthStop, Head().DepthStep})
+            Assert.Matches(If(input.Contains("STEP.M   0.5"), "\r\n1002\s+67.50*\s+2535.0*\s*\r\n$", "\r\n1002\s+70.0*\s+2540.0*\s*\r\n$"), Result())
+        Next
     End Sub
 
     <Fact>

@@ -10,7 +10,6 @@ Friend Class frmToolsASCII2LAS
 	Dim MessageBoard As String
 
     Dim Terminate As Boolean
-	Dim thread1 As System.Threading.Thread
 	Dim thread2 As Threading.Thread
 
 	''' <summary>

@@ -452,11 +452,7 @@ nextFile:
             PutInLogFile("error file skipped")
             fileList.GetWellList().Item(Index) = tempFile & "_file_skipped"
             SaveFaultyFile(tempFile)
-            If Me.Text = "Change LAS file names to their UWI or API number" Then
-                GoTo byebye
-            Else
-                GoTo byebye
-            End If
+            GoTo byebye
         End If
 
         ' The form title selects rename mode. This branch copies files and never writes to
